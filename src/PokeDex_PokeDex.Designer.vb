@@ -1,0 +1,124 @@
+Partial Public Class PokeDex_PokeDex
+    Inherits PokeDex_PokePage
+
+    Friend WithEvents lblHome As System.Windows.Forms.Label
+    Friend WithEvents btnPrev As RoundedButton
+    Friend WithEvents LabelEx1 As LabelEx
+    Friend WithEvents pnlScroll As PanelEx
+    Friend WithEvents lblBack As LabelEx
+    Friend WithEvents btnNext As RoundedButton
+
+    Private Sub InitializeComponent()
+        Me.pnlScroll = New PanelEx()
+        Me.lblBack = New LabelEx()
+        Me.LabelEx1 = New LabelEx()
+        Me.lblHome = New System.Windows.Forms.Label()
+        Me.btnPrev = New RoundedButton()
+        Me.btnNext = New RoundedButton()
+        Me.pnlScroll.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnlScroll
+        '
+        Me.pnlScroll.AutoScroll = True
+        Me.pnlScroll.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.pnlScroll.BackgroundImage = Global.PokeApiNet.My.Resources.Resources.Pokeball_Overlay_Centered
+        Me.pnlScroll.BackgroundImageOffset = New System.Drawing.Point(187, -28)
+        Me.pnlScroll.Controls.Add(Me.lblBack)
+        Me.pnlScroll.Controls.Add(Me.LabelEx1)
+        Me.pnlScroll.Controls.Add(Me.lblHome)
+        Me.pnlScroll.Controls.Add(Me.btnPrev)
+        Me.pnlScroll.Controls.Add(Me.btnNext)
+        Me.pnlScroll.Location = New System.Drawing.Point(0, 0)
+        Me.pnlScroll.Margin = New System.Windows.Forms.Padding(0)
+        Me.pnlScroll.Name = "pnlScroll"
+        Me.pnlScroll.Size = New System.Drawing.Size(281, 533)
+        Me.pnlScroll.TabIndex = 8
+        '
+        'lblBack
+        '
+        Me.lblBack.BackColor = System.Drawing.Color.Transparent
+        Me.lblBack.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblBack.Font = New System.Drawing.Font("Microsoft YaHei UI", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblBack.ForeColor = System.Drawing.Color.Black
+        Me.lblBack.Location = New System.Drawing.Point(8, 12)
+        Me.lblBack.Name = "lblBack"
+        Me.lblBack.Size = New System.Drawing.Size(25, 22)
+        Me.lblBack.TabIndex = 8
+        Me.lblBack.Text = "←"
+        '
+        'LabelEx1
+        '
+        Me.LabelEx1.BackColor = System.Drawing.Color.Transparent
+        Me.LabelEx1.Font = New System.Drawing.Font("Microsoft YaHei UI", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelEx1.ForeColor = System.Drawing.Color.Black
+        Me.LabelEx1.Location = New System.Drawing.Point(223, 12)
+        Me.LabelEx1.Name = "LabelEx1"
+        Me.LabelEx1.Size = New System.Drawing.Size(25, 22)
+        Me.LabelEx1.TabIndex = 6
+        Me.LabelEx1.Text = "☰"
+        '
+        'lblHome
+        '
+        Me.lblHome.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblHome.BackColor = System.Drawing.Color.Transparent
+        Me.lblHome.Font = New System.Drawing.Font("Microsoft YaHei", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblHome.Location = New System.Drawing.Point(3, 65)
+        Me.lblHome.Name = "lblHome"
+        Me.lblHome.Size = New System.Drawing.Size(274, 27)
+        Me.lblHome.TabIndex = 1
+        Me.lblHome.Text = "Pokédex"
+        '
+        'btnPrev
+        '
+        Me.btnPrev.ButtonColor = System.Drawing.Color.Silver
+        Me.btnPrev.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnPrev.FlatBottom = False
+        Me.btnPrev.FlatTop = False
+        Me.btnPrev.Font = Me.Font
+        Me.btnPrev.ForeColor = System.Drawing.Color.Black
+        Me.btnPrev.HasShadow = False
+        Me.btnPrev.Location = New System.Drawing.Point(8, 100)
+        Me.btnPrev.Name = "btnPrev"
+        Me.btnPrev.Radius = 20.0!
+        Me.btnPrev.Size = New System.Drawing.Size(98, 50)
+        Me.btnPrev.TabIndex = 0
+        Me.btnPrev.Text = "Prev Page"
+        Me.btnPrev.Visible = False
+        '
+        'btnNext
+        '
+        Me.btnNext.ButtonColor = System.Drawing.Color.Silver
+        Me.btnNext.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnNext.FlatBottom = False
+        Me.btnNext.FlatTop = False
+        Me.btnNext.Font = New System.Drawing.Font("Microsoft YaHei", 9.75!)
+        Me.btnNext.ForeColor = System.Drawing.Color.Black
+        Me.btnNext.HasShadow = False
+        Me.btnNext.Location = New System.Drawing.Point(112, 100)
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Radius = 20.0!
+        Me.btnNext.Size = New System.Drawing.Size(110, 50)
+        Me.btnNext.TabIndex = 0
+        Me.btnNext.Text = "Next Page"
+        Me.btnNext.Visible = False
+        '
+        'PokeDex_PokeDex
+        '
+        Me.AutoSize = True
+        Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
+        Me.BackColor = System.Drawing.Color.White
+        Me.Controls.Add(Me.pnlScroll)
+        Me.DoubleBuffered = True
+        Me.Font = New System.Drawing.Font("Microsoft YaHei", 9.75!)
+        Me.Margin = New System.Windows.Forms.Padding(0)
+        Me.MaximumSize = New System.Drawing.Size(280, 0)
+        Me.MinimumSize = New System.Drawing.Size(280, 533)
+        Me.Name = "PokeDex_PokeDex"
+        Me.Size = New System.Drawing.Size(280, 533)
+        Me.pnlScroll.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class

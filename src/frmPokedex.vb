@@ -1,0 +1,66 @@
+Public Class frmPokedex
+    Private pokeClient As New PokeApiClient
+
+    Private Sub frmPokedex_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' DisplayMember and ValueMember are set before DataSource, so the list shows each name and
+        ' SelectedValue gives its url.
+        cboPokedexRegions.DisplayMember = "name"
+        cboPokedexRegions.ValueMember = "url"
+
+        Dim cts As New System.Threading.CancellationTokenSource
+
+        Dim regions As NamedApiResourceList(Of Pokedex) = pokeClient.GetNamedResourcePage(Of Pokedex)(cts.Token)
+
+        ' Only the one page fetched here is listed. Binding selects the first entry, which raises
+        ' SelectedIndexChanged and loads that index.
+        cboPokedexRegions.DataSource = regions.Results
+    End Sub
+
+    Private Sub ClearScreen()
+        txtId.Clear()
+        txtName.Clear()
+        txtRegion.Clear()
+        chkMainSeries.Checked = False
+        txtCount.Clear()
+        ListView1.Items.Clear()
+        lstVersionGroups.DataSource = Nothing
+    End Sub
+
+    Private Sub frmPokedex_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        pokeClient.Close()
+    End Sub
+
+    Private Sub frmPokedex_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+
+    End Sub
+
+    Private Async Sub cboPokedexRegions_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPokedexRegions.SelectedIndexChanged
+        ' Clearing first hides the previous index while the request runs. It also leaves the
+        ' region box blank when Region is Nothing.
+        ClearScreen()
+        Dim cts As New System.Threading.CancellationTokenSource
+        Dim pokedex As Pokedex = Await pokeClient.GetResourceByUrlAsync(Of Pokedex)(CStr(cboPokedexRegions.SelectedValue), cts.Token)
+
+        If pokedex Is Nothing = False Then
+            With pokedex
+                txtCount.Text = .PokemonEntries.Count
+                txtId.Text = .Id
+                txtName.Text = .Name
+                If .Region Is Nothing = False Then
+                    txtRegion.Text = .Region.Name
+                End If
+                chkMainSeries.Checked = .IsMainSeries
+                For Each pokeentry As PokemonEntry In .PokemonEntries
+                    ' Entry numbers are padded to three digits, so 7 shows as "007" while 1000
+                    ' stays "1000".
+                    ListView1.Items.Add($"{Format(pokeentry.EntryNumber, "000")} {pokeentry.PokemonSpecies.Name}")
+                Next
+                lstVersionGroups.DisplayMember = "Name"
+                lstVersionGroups.ValueMember = "Url"
+                lstVersionGroups.DataSource = .VersionGroups
+            End With
+        End If
+
+    End Sub
+
+End Class
