@@ -167,11 +167,11 @@ Public Class Form1
                                ' Region sprites are looked up by the region name alone, whereas
                                ' locations and areas use the region name plus their own name. A
                                ' missing or empty result returns Nothing, which means no sprite.
-                               Dim lst = SerebiiNet.PokeEarth.Images.Item(c.Name, "")
+                               Dim lst = SerebiiNet.PokeEarth.Images(c.Name, "")
                                If lst IsNot Nothing AndAlso lst.Count <> 0 Then
-                                   ' New Task(Of Bitmap) creates the task unstarted, so the image
-                                   ' is fetched only if the list starts the task it receives.
-                                   Return New Task(Of Bitmap)(Function() pokeClient.GetImage(lst(0), Nothing))
+                                   ' Task.Run starts the fetch at once, so the list's await on it
+                                   ' completes and the worker goes on to the next region.
+                                   Return Task.Run(Function() pokeClient.GetImage(lst(0), Nothing))
                                End If
                                Return Nothing
                            End Function
@@ -475,7 +475,7 @@ Public Class Form1
     Private Async Function GetLocationImage(item As Location) As Task(Of Bitmap)
         Dim PokeLoc As String = item.Name
         Dim PokeReg As String = item.Region.Name
-        Dim lst = SerebiiNet.PokeEarth.Images.Item(PokeReg, PokeLoc)
+        Dim lst = SerebiiNet.PokeEarth.Images(PokeReg, PokeLoc)
         If lst IsNot Nothing AndAlso lst.Count <> 0 Then
             Return Await Me.pokeClient.GetImageAsync(lst(0), Nothing)
         End If
@@ -489,7 +489,7 @@ Public Class Form1
     Private Async Function GetAreaImage(region As NamedApiResource(Of Region), area As LocationArea) As Task(Of Bitmap)
         Dim PokeLoc As String = area.Name
         Dim PokeReg As String = region.Name
-        Dim lst = SerebiiNet.PokeEarth.Images.Item(PokeReg, PokeLoc)
+        Dim lst = SerebiiNet.PokeEarth.Images(PokeReg, PokeLoc)
         If lst IsNot Nothing AndAlso lst.Count <> 0 Then
             Return Await Me.pokeClient.GetImageAsync(lst(0), Nothing)
         End If

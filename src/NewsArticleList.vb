@@ -43,14 +43,14 @@ Public Class NewsArticleList
   ''' </summary>
   Private NotInheritable Class NewsCacheBinder
     Inherits SerializationBinder
-    Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
-      Dim t = Type.GetType(typeName & ", " & assemblyName)
+    Public Overrides Function BindToType(assemblyName As String, typeName As String) As System.Type
+      Dim t = System.Type.GetType(typeName & ", " & assemblyName)
       If t Is Nothing OrElse Not IsAllowed(t) Then
         Throw New SerializationException("Unexpected type in news cache: " & typeName)
       End If
       Return t
     End Function
-    Private Shared Function IsAllowed(t As Type) As Boolean
+    Private Shared Function IsAllowed(t As System.Type) As Boolean
       If t.IsArray Then Return IsAllowed(t.GetElementType())
       If t.IsGenericType Then
         For Each arg In t.GetGenericArguments()
@@ -122,7 +122,7 @@ Public Class NewsArticleList
     Try
       Dim wc As New WebClient
       wc.Headers.Add("user-agent", "Mozilla/4.0 (compatible; MSIE 6.0; Windows NT 5.2; .NET CLR 1.0.3705;)")
-      Dim uri As New Uri("https://bulbagarden.net/")
+      Dim uri As New Uri(My.Settings.NewsUrl)
       Using sr = New StreamReader(wc.OpenRead(uri))
         Dim line As String = sr.ReadLine()
         Do
@@ -152,7 +152,7 @@ Public Class NewsArticleList
                     ' 45 is the prefix length; for the url "/threads/abc.12/" the Id becomes
                     ' "abc.12/".
                     newart.url = line.Substring(45).Replace(""">", "")
-                    newart.Href = New Uri("https://bulbagarden.net" & newart.url)
+                    newart.Href = New Uri(uri, newart.url)
                     newart.Id = newart.url.Replace("/threads/", "")
                     ' The Id must be set here, before the cache check and before the card closes.
                     If cy.ContainsKey(newart.Id) Then

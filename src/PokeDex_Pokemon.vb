@@ -231,7 +231,7 @@ Partial Public Class PokeDex_Pokemon
             'Moves
             Dim pokemonMoves As New ArrayList()
             Dim moveItems As New Dictionary(Of Integer, PokeApiNet.PokemonMove())
-            For Each move In pokemon.Moves
+            For Each move As PokemonMove In pokemon.Moves
                 Dim levelLearnedAt As Integer = -1
                 For Each versionGroup In move.VersionGroupDetails
                     ' Only the first level-up or form-change entry sets the level. Moves with
@@ -619,7 +619,7 @@ Partial Public Class PokeDex_Pokemon
 
         Dim pokemonMoves As New ArrayList()
         Dim moveItems As New Dictionary(Of Integer, PokeApiNet.PokemonMove())
-        For Each move In Me._loadedPokemon.Moves
+        For Each move As PokemonMove In Me._loadedPokemon.Moves
             Dim levelLearnedAt As Integer = -1
             For Each versionGroup In move.VersionGroupDetails
                 If versionGroup.MoveLearnMethod.Name = "level-up" Or versionGroup.MoveLearnMethod.Name = "form-change" Then

@@ -44,7 +44,7 @@ Partial Public Class PokeDex_Splash
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
         MyBase.OnPaint(e)
         Using b As New SolidBrush(Color.Red)
-            e.Graphics.FillRectangle(b, 0.0, 0.0, Me.Width, Me.Height / 2)
+            e.Graphics.FillRectangle(b, 0.0F, 0.0F, Me.Width, Me.Height / 2.0F)
         End Using
         ' The texture is drawn twice side by side in each half. While it scrolls left by up to its
         ' own width, the second copy fills the gap on the right.
@@ -56,7 +56,7 @@ Partial Public Class PokeDex_Splash
         block.Y = lowerBlock.Y
         e.Graphics.DrawImage(My.Resources.texture, block)
 
-        e.Graphics.DrawLine(SystemPens.Control, 0.0, Me.Height / 2, Me.Width, Me.Height / 2)
+        e.Graphics.DrawLine(SystemPens.Control, 0.0F, Me.Height / 2.0F, Me.Width, Me.Height / 2.0F)
 
         Dim logoRect As RectangleF = RoundedButton.ScaleRect(My.Resources.Resources.Pokedex_logo.Size, New Rectangle(10, 0, Me.DisplayRectangle.Width - 20, Me.DisplayRectangle.Height), SizeF.Empty)
         Dim V3Rect As New Rectangle(170, logoRect.Y - 40, My.Resources.Resources.V3.Width, My.Resources.Resources.V3.Height)

@@ -1,4 +1,4 @@
-Imports PokeDex_PokeDex
+Imports PokeApiNet.PokeDex_PokeDex
 
 Partial Class PokemonEvolutionItem
 
