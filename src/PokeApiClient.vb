@@ -7,6 +7,8 @@ Imports Newtonsoft.Json.Serialization
 ''' <summary>
 ''' Reads the REST API at the address in My.Settings.PokeApiUrl. Every await here leaves the
 ''' caller's context, so the synchronous members can block the UI thread without deadlocking.
+''' Requests are sent from the thread pool: Mono's handler connects on the sending thread, and
+''' the pages' workers must return at their first await, before the next page load aborts them.
 ''' </summary>
 Public Class PokeApiClient
     Private Shared ReadOnly JsonSettings As New JsonSerializerSettings With {
@@ -47,7 +49,7 @@ Public Class PokeApiClient
     ''' no such resource.
     ''' </summary>
     Public Async Function GetResourceByUrlAsync(Of T)(url As String, Optional token As CancellationToken = Nothing) As Task(Of T)
-        Using response = Await _http.GetAsync(url, token).ConfigureAwait(False)
+        Using response = Await Task.Run(Function() _http.GetAsync(url, token)).ConfigureAwait(False)
             If response.StatusCode = HttpStatusCode.NotFound Then Return Nothing
             response.EnsureSuccessStatusCode()
             Return JsonConvert.DeserializeObject(Of T)(Await response.Content.ReadAsStringAsync().ConfigureAwait(False), JsonSettings)
@@ -101,7 +103,7 @@ Public Class PokeApiClient
     Public Async Function GetImageAsync(url As String, Optional token As CancellationToken = Nothing) As Task(Of Bitmap)
         If String.IsNullOrEmpty(url) Then Return Nothing
         Try
-            Using response = Await _http.GetAsync(url, token).ConfigureAwait(False)
+            Using response = Await Task.Run(Function() _http.GetAsync(url, token)).ConfigureAwait(False)
                 If Not response.IsSuccessStatusCode Then Return Nothing
                 Using stream = Await response.Content.ReadAsStreamAsync().ConfigureAwait(False)
                     If url.EndsWith(".svg", StringComparison.OrdinalIgnoreCase) Then

@@ -191,7 +191,7 @@ Public Class RadioHeader
             Else
                 ' The checked header is drawn in bold. The bold font is created and disposed on
                 ' each paint.
-                Using font As New Font(Font, FontStyle.Bold)
+                Using font As New Font(Me.Font, FontStyle.Bold)
                     e.Graphics.DrawString(Text, font, b, ClientRectangle, _sf)
                 End Using
             End If
