@@ -2,7 +2,9 @@
 # Starts the program against the stand-in server: builds both, starts the stand-in on
 # 127.0.0.1:$PORT (8086 unless set), points the program's three addresses at it in the
 # PokeApiNet.exe.config beside the program, and runs the program with this script's arguments.
+# MONO_IOMAP lets the news cache path with its backslash (cache\news.dat) work under Mono.
 set -e
+export MONO_IOMAP=all
 root=$(cd "$(dirname "$0")/.." && pwd)
 port=${PORT:-8086}
 dotnet build "$root/stubs/StandIn/StandIn.vbproj" -nologo -v q

@@ -1,0 +1,68 @@
+Imports System.Reflection
+
+<Collection("stand-in")>
+Public Class PokedexListTests
+    Private Shared Function TileNames(dex As PokeDex_PokeDex) As String()
+        Return dex.pnlScroll.Controls.OfType(Of PokemonButton).Where(Function(b) b.Tag IsNot Nothing).Select(Function(b) b.Text).ToArray
+    End Function
+
+    Private Shared Sub CallPrivate(target As Object, name As String, ParamArray args As Object())
+        target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
+    <Fact>
+    Public Sub PokedexListShowsEachPokemonWithItsSpecies()
+        Using form = OpenHome()
+            Click(Page(Of PokeDex_Home)(form).btnPokedex)
+            Dim dex = Page(Of PokeDex_PokeDex)(form)
+            Dim tiles = LoadedTiles(dex)
+            Assert.Equal({"Bulbasaur", "Ivysaur", "Venusaur", "Pikachu", "Raichu", "Mew", "Pichu", "Togepi", "Togetic"}, tiles.Select(Function(t) t.Text))
+            Assert.Equal({1, 2, 3, 25, 26, 151, 172, 175, 176}, tiles.Select(Function(t) t.PokeIndex))
+            Assert.Equal(Color.Green.ToArgb, tiles(0).ButtonColor.ToArgb)
+            Assert.Equal(Color.FromArgb(255, 206, 74), tiles(3).ButtonColor)
+            Assert.Equal(Color.Black, tiles(7).ForeColor)
+            Assert.Equal({"grass", "poison"}, tiles(0).Types.Select(Function(t) t.Type.Name))
+            Assert.Equal({False, True, True}, {tiles(0).IsMythical, tiles(5).IsMythical, tiles(6).IsBaby})
+            Assert.False(dex.btnNext.Visible)
+            Click(tiles(3))
+            Assert.Equal("Pikachu", Page(Of PokeDex_Pokemon)(form).RoundedButton1.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TypeAndGenerationFiltersQueryTheListAgain()
+        Using form = OpenHome()
+            Click(Page(Of PokeDex_Home)(form).btnPokedex)
+            Dim dex = Page(Of PokeDex_PokeDex)(form)
+            LoadedTiles(dex)
+            ' The type filter menu's item for Electric.
+            CallPrivate(dex, "filterType", New ToolStripMenuItem("Electric"), EventArgs.Empty)
+            WaitFor(Function() TileNames(dex).SequenceEqual({"Pikachu", "Raichu", "Pichu"}))
+
+            ' Generation from the menu opens the picker; its second tile filters by generation too.
+            CallPrivate(dex, "ListGenerations", Nothing, EventArgs.Empty)
+            Dim picker = dex.Controls.OfType(Of PokeDex_Generation).Single
+            Dim generationTiles = Function() picker.Controls.OfType(Of RoundedButton).Where(Function(b) b.Tag IsNot Nothing).ToList
+            WaitFor(Function() generationTiles().Count = 2)
+            Assert.Equal({"Generation I", "Generation Ii"}, generationTiles().Select(Function(b) b.Text))
+            Click(generationTiles()(1))
+            WaitFor(Function() TileNames(dex).SequenceEqual({"Pichu"}))
+            Assert.True(picker.IsDisposed)
+
+            CallPrivate(dex, "filterType", New ToolStripMenuItem("Electric"), EventArgs.Empty)
+            WaitFor(Function() TileNames(dex).SequenceEqual({"Pichu", "Togepi", "Togetic"}))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SearchResultsKeepThePreviousValueOfAFieldAnEntryLacks()
+        Dim answer = "{""data"":{""pokemon_v2_pokemon"":[" &
+            "{""id"":122,""order"":122,""name"":""mr-mime"",""pokemon_species_id"":122,""pokemon_v2_pokemonspecy"":{""generation_id"":1}}," &
+            "{""id"":439,""order"":439,""name"":""mime-jr"",""pokemon_v2_pokemonspecy"":{""generation_id"":4}}]}}"
+        Dim results As New PokeDex_PokeDex.SearchResults(New GraphQL.GraphQLResult With {.OrginalJSON = answer})
+        Assert.Equal({"Mr Mime", "Mime Jr"}, results.Items.Select(Function(i) i.PokemonName))
+        Assert.Equal({122, 439}, results.Items.Select(Function(i) i.EntryID))
+        Assert.Equal({122, 122}, results.Items.Select(Function(i) i.SpeciesID))
+        Assert.Equal({1, 4}, results.Items.Select(Function(i) i.GenerationID))
+    End Sub
+End Class

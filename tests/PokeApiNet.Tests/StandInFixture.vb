@@ -1,0 +1,83 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+
+''' <summary>
+''' Starts the stand-in server once for every test and points the program's three addresses at it,
+''' as the README's start command does.
+''' </summary>
+Public Class StandInFixture
+    Public ReadOnly Server As StandIn.StandInServer
+
+    Public Sub New()
+        ' An exception in the program's handlers fails the test instead of opening a dialog.
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Server = New StandIn.StandInServer(port)
+        Server.Start()
+        With Global.PokeApiNet.My.MySettings.Default
+            .Item("PokeApiUrl") = Server.BaseAddress & "api/v2/"
+            .Item("GraphQLUrl") = Server.BaseAddress & "graphql/v1beta"
+            .Item("NewsUrl") = Server.BaseAddress & "news/"
+        End With
+    End Sub
+End Class
+
+<CollectionDefinition("stand-in")>
+Public Class StandInCollection
+    Implements ICollectionFixture(Of StandInFixture)
+End Class
+
+''' <summary>
+''' Drives the program's controls as a user does, pumping messages while its pages load.
+''' </summary>
+Public Module Ui
+    Public Sub Click(control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    Public Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 30)
+        Dim deadline = Date.Now.AddSeconds(seconds)
+        Do Until condition()
+            If Date.Now > deadline Then Throw New TimeoutException("The page did not get there in " & seconds & " s.")
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' The page on top, once Form1 shows one of type T.
+    ''' </summary>
+    Public Function Page(Of T As Control)(form As Form1) As T
+        WaitFor(Function() form.Controls.OfType(Of T).Any)
+        Return form.Controls.OfType(Of T).Single
+    End Function
+
+    ''' <summary>
+    ''' Form1 past its splash, on the home page with its news loaded.
+    ''' </summary>
+    Public Function OpenHome() As Form1
+        Dim form As New Form1
+        form.Show()
+        Click(form.PokeDex_Splash1)
+        Dim home = Page(Of PokeDex_Home)(form)
+        WaitFor(Function() home.NewsArticleList1.FlowLayoutPanel1.Controls.Count > 0)
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' The list's item buttons once each has its resource in Tag.
+    ''' </summary>
+    Public Function LoadedTiles(list As Control) As List(Of PokemonButton)
+        Dim tiles = Function() list.Controls.OfType(Of Panel).SelectMany(Function(p) p.Controls.OfType(Of PokemonButton)).ToList
+        WaitFor(Function() tiles().Count > 0 AndAlso tiles().All(Function(b) b.Tag IsNot Nothing))
+        Return tiles()
+    End Function
+
+    Public Function PrivateField(target As Object, name As String) As Object
+        Return target.GetType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
+    End Function
+End Module
