@@ -462,6 +462,9 @@ Public Class Form1
         newpage.LoadListQuery(pokeClient)
         AddHandler newpage.SelectedPokemonChanged, AddressOf PokeDex_SelectedPokemonChanged
         Me.Controls.Add(newpage)
+        ' The tiles were laid out before the page was on the form, and Mono's Windows Forms sizes
+        ' the list's scroll area only in a layout done after that.
+        newpage.pnlScroll.PerformLayout()
     End Sub
 
     Private Async Function GetPokeItemImage(iz As Item) As Task(Of Bitmap)

@@ -24,6 +24,9 @@ Public Class PokedexListTests
             Assert.Equal({"grass", "poison"}, tiles(0).Types.Select(Function(t) t.Type.Name))
             Assert.Equal({False, True, True}, {tiles(0).IsMythical, tiles(5).IsMythical, tiles(6).IsBaby})
             Assert.False(dex.btnNext.Visible)
+            ' On its first opening the list's scroll bar reaches the last tile, below the fold.
+            Assert.True(dex.pnlScroll.VerticalScroll.Visible)
+            Assert.InRange(tiles.Last.Bottom, dex.pnlScroll.ClientSize.Height + 1, dex.pnlScroll.VerticalScroll.Maximum + 1)
             Click(tiles(3))
             Assert.Equal("Pikachu", Page(Of PokeDex_Pokemon)(form).RoundedButton1.Text)
         End Using
