@@ -106,10 +106,10 @@ Public Class PokeDex_NewsArticle
     Private Shared Sub OpenInBrowser(link As String)
         Dim target As Uri = Nothing
         ' Links that are not absolute http or https URLs are ignored silently. Process.Start with
-        ' a URL opens it in the default browser.
+        ' a URL opens it in the default browser; Mono hands none to it on Linux, xdg-open does.
         If Uri.TryCreate(link, UriKind.Absolute, target) AndAlso
            (target.Scheme = Uri.UriSchemeHttp OrElse target.Scheme = Uri.UriSchemeHttps) Then
-            Process.Start(target.AbsoluteUri)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", target.AbsoluteUri) Else Process.Start(target.AbsoluteUri)
         End If
     End Sub
 

@@ -178,7 +178,8 @@ Partial Public Class PokeDex_Splash
             MyBase.OnClick(e)
             Return
         End If
-        Process.Start(links(areaIndex))
+        ' Mono hands no URL to the desktop's browser on Linux; xdg-open does.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", links(areaIndex)) Else Process.Start(links(areaIndex))
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick

@@ -14,6 +14,18 @@ Public Class NavigationTests
     End Sub
 
     <Fact>
+    Public Sub SplashLinkOpensItsAddressAndStaysOnTheSplash()
+        Using form As New Form1
+            form.Show()
+            Dim splash = form.PokeDex_Splash1
+            ' The pointer over "Mira Example", the first link area.
+            Mouse(splash, "OnMouseMove", New Point(120, 365))
+            Assert.Equal("https://dribbble.com/shots/6540871-Pokedex-App", OpenedInBrowser(Sub() Click(splash)))
+            Assert.False(splash.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BackReturnsOnePageAtATimeDownToHome()
         Using form = OpenHome()
             Dim home = Page(Of PokeDex_Home)(form)

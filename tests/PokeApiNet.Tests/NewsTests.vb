@@ -37,4 +37,20 @@ Public Class NewsTests
         Assert.Equal({ids(0), ids(1), older.Id}, merged.cy.Keys)
         Assert.Equal(3, merged.FlowLayoutPanel1.Controls.OfType(Of PokeDex_NewsArticle).Count)
     End Sub
+
+    <Fact>
+    Public Sub ACardOpensItsArticleAndItsAuthorTheAuthorsPage()
+        Using form = OpenHome()
+            Dim card = Page(Of PokeDex_Home)(form).NewsArticleList1.FlowLayoutPanel1.Controls.OfType(Of PokeDex_NewsArticle).First
+            Dim article As NewsArticleList.NewsArticle = PrivateField(card, "_Article")
+            ' The author's name is where the last paint put it.
+            card.Refresh()
+            Dim author As Rectangle = PrivateField(card, "_aNameRect")
+            Dim onAuthor = New Point(author.X + author.Width \ 2, author.Y + author.Height \ 2)
+            Mouse(card, "OnMouseMove", onAuthor)
+            Assert.Equal(article.AuthorLink.AbsoluteUri, OpenedInBrowser(Sub() Mouse(card, "OnMouseClick", onAuthor)))
+            Mouse(card, "OnMouseMove", New Point(2, 2))
+            Assert.Equal(article.Href.AbsoluteUri, OpenedInBrowser(Sub() Mouse(card, "OnMouseClick", New Point(2, 2))))
+        End Using
+    End Sub
 End Class

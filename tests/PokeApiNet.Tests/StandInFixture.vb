@@ -77,6 +77,34 @@ Public Module Ui
         Return tiles()
     End Function
 
+    ''' <summary>
+    ''' The address that action opens in the browser, as a fake xdg-open first on PATH is given it.
+    ''' </summary>
+    Public Function OpenedInBrowser(action As Action) As String
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)
+        IO.Directory.CreateDirectory(folder)
+        Dim opener = IO.Path.Combine(folder, "xdg-open"), log = opener & ".log"
+        IO.File.WriteAllText(opener, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & log & ".part"" && mv """ & log & ".part"" """ & log & """" & vbLf)
+        Process.Start("chmod", "+x " & opener).WaitForExit()
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & IO.Path.PathSeparator & path)
+        Try
+            action()
+            WaitFor(Function() IO.File.Exists(log))
+            Return IO.File.ReadAllText(log).Trim
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+            IO.Directory.Delete(folder, True)
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Raises the control's mouse handler (OnMouseMove, OnMouseClick) at location, left button.
+    ''' </summary>
+    Public Sub Mouse(control As Control, handler As String, location As Point)
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, location.X, location.Y, 0)})
+    End Sub
+
     Public Function PrivateField(target As Object, name As String) As Object
         Return target.GetType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
     End Function
