@@ -318,6 +318,7 @@ Public Class RoundedButton
                     e.Graphics.DrawImage(shadowBitmap, New Point(0, 0))
                 End Using
             End If
+            path.Dispose()
         End If
         If imageBack IsNot Nothing Then
             ' Only the width and height from ScaleRect are used; its centring offsets are
@@ -528,6 +529,7 @@ Public Class StatBar
                                 g.FillPath(barBrush, fillPath)
                             End Using
                         End Using
+                        scaleMatrix.Dispose()
                     End Using
                     e.Graphics.InterpolationMode = InterpolationMode.HighQualityBicubic
                     e.Graphics.SmoothingMode = SmoothingMode.AntiAlias

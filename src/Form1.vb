@@ -450,14 +450,21 @@ Public Class Form1
 
     ''' <summary>
     ''' The current page is removed before the await, so the form shows no page until
-    ''' CreateFromQuery completes. If the query throws, the exception leaves this Async Sub with the
-    ''' history unchanged and no page added.
+    ''' CreateFromQuery completes. If the query throws, the page before is put back with the history
+    ''' unchanged, and the error is shown.
     ''' </summary>
     Private Async Sub PokedexHome_PokeDexClick(sender As Object, e As EventArgs)
         Me.Focus()
         Me.Controls.Remove(navHistory.Peek)
 
-        Dim newpage As PokeDex_PokeDex = Await PokeDex_PokeDex.CreateFromQuery(pokeClient)
+        Dim newpage As PokeDex_PokeDex
+        Try
+            newpage = Await PokeDex_PokeDex.CreateFromQuery(pokeClient)
+        Catch ex As Exception
+            Me.Controls.Add(navHistory.Peek)
+            MsgBox(ex.Message)
+            Return
+        End Try
         navHistory.Push(newpage)
         newpage.LoadListQuery(pokeClient)
         AddHandler newpage.SelectedPokemonChanged, AddressOf PokeDex_SelectedPokemonChanged

@@ -39,7 +39,7 @@ Partial Class PokeDex_ItemInfo
         Me.txtCost.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtCost.Font = New System.Drawing.Font("Microsoft YaHei", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtCost.ForeColor = System.Drawing.Color.Black
-        Me.txtCost.Location = New System.Drawing.Point(141, 61)
+        Me.txtCost.Location = New System.Drawing.Point(141, 84)
         Me.txtCost.Name = "txtCost"
         Me.txtCost.ReadOnly = True
         Me.txtCost.Size = New System.Drawing.Size(123, 18)

@@ -23,8 +23,8 @@ Public Class PokeDex_ItemInfo
         lblName.Text = pokemonResource.NameFormatted
         txtCategory.Text = pokemonResource.Category.NameFormatted
         txtCost.Text = Format(pokemonResource.Cost, "#,###")
-        ' Only the first effect entry is shown. With no entries, the box keeps its old text.
-        If pokemonResource.EffectEntries.Count <> 0 Then txtEffect.Text = pokemonResource.EffectEntries.FirstOrDefault.Effect
+        ' Only the first effect entry is shown. With no entries, the box is emptied.
+        txtEffect.Text = If(pokemonResource.EffectEntries.Count <> 0, pokemonResource.EffectEntries.FirstOrDefault.Effect, "")
         txtFlingEffect.Text = If(pokemonResource.FlingEffect Is Nothing, "", pokemonResource.FlingEffect.NameFormatted)
         txtFlingPower.Text = pokemonResource.FlingPower
         lstGames.DisplayMember = "NameFormatted"

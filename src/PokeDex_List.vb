@@ -25,6 +25,10 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
 
     Dim work As Threading.Thread
     Dim cancel As New Threading.CancellationTokenSource()
+    ''' <summary>
+    ''' The UI thread's context, which the worker hands the buttons' updates to.
+    ''' </summary>
+    Private ReadOnly ui As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
 
     Private _ItemsPerPage As Integer = 48
     Public Property ItemsPerPage As Integer
@@ -54,28 +58,30 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
     Private ReadOnly Property MaxPages As Integer
         Get
             If _Items Is Nothing Then Return 0
-            ' The last page index is the count divided by the page size, rounded down. With 100
-            ' items at 48 per page this is 2, so pages 0, 1 and 2 hold 48, 48 and 4 items.
-            Return _ItemCount \ _ItemsPerPage
+            ' Pages are zero-based. With 100 items at 48 per page this is 99 \ 48 = 2, so pages 0,
+            ' 1 and 2 hold 48, 48 and 4 items; 96 items give 1.
+            Return (_ItemCount - 1) \ _ItemsPerPage
         End Get
     End Property
 
     Public Async Sub LoadList()
         If _client Is Nothing Then Return
+        ' The page's first index is taken before the awaits, so a page change meanwhile does not
+        ' file these entries under the new page. The list's own requests take no token: LoadPage
+        ' cancels the one of the worker it replaces, which must not drop a later page's load.
+        Dim first = _pageIndex * _ItemsPerPage
         ' The total count is fetched only while it is still zero, so every later page change
         ' reuses it.
         If _ItemCount = 0 Then
-            Dim ListAll = Await _client.GetNamedResourcePageAsync(Of T2)(Me.sNameFilter, cancel.Token)
+            Dim ListAll = Await _client.GetNamedResourcePageAsync(Of T2)(Me.sNameFilter, Nothing)
             _ItemCount = ListAll.Count  'Have to get the total count of items
         End If
-        Dim response = Await _client.GetNamedResourcePageAsync(Of T2)(Me.sNameFilter, _ItemsPerPage, _pageIndex * _ItemsPerPage, cancel.Token)
+        Dim response = Await _client.GetNamedResourcePageAsync(Of T2)(Me.sNameFilter, _ItemsPerPage, first, Nothing)
 
         For y = 0 To response.Results.Count - 1
             ' Entries are keyed by their index across the whole list, so loading a page again does
             ' not add duplicates.
-            If Not _Items.ContainsKey(_pageIndex * _ItemsPerPage + y) Then
-                _Items.Add(_pageIndex * _ItemsPerPage + y, response.Results.Item(y))
-            End If
+            _Items.TryAdd(first + y, response.Results.Item(y))
 
         Next
 
@@ -132,6 +138,8 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
     ''' <remarks></remarks>
     Private Sub LoadPage()
         _stop = True
+        ' Cancelling stops the previous worker's request and keeps it from updating this page.
+        cancel.Cancel()
         If work IsNot Nothing Then work.Abort()
 
         ItemQueue = New Concurrent.ConcurrentQueue(Of Integer)
@@ -147,6 +155,9 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
             If lastControl Is Nothing Then Exit Do
             lastControl.Dispose()
             pnlScroll.Controls.Remove(lastControl)
+            ' Each button has fonts of its own, made in LoadItem.
+            lastControl.Font.Dispose()
+            lastControl.GenusFont.Dispose()
         Loop While lastControl IsNot Nothing
 
         Dim rectLast As Rectangle
@@ -189,7 +200,7 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
     Private _stop As Boolean = False
 
     Dim _ItemCount As Integer
-    Dim _Items As New Dictionary(Of Integer, NamedApiResource(Of T2))
+    Dim _Items As New Concurrent.ConcurrentDictionary(Of Integer, NamedApiResource(Of T2))
 
 
     Public Delegate Function GetSprite(i As T2) As Task(Of Bitmap)
@@ -201,27 +212,35 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
     Public Property OnGetSprite As GetSprite
 
     Private Async Sub LookingForWork()
-        Do While True
-            Dim pe As T2
-            Dim i As Integer = -1
-            If ItemQueue.TryDequeue(i) Then
-                pe = Await _client.GetResourceByUrlAsync(Of T2)(_Items(i).Url, cancel.Token)
-                If _onGetSprite IsNot Nothing Then
-                    Dim bm = Await _onGetSprite(pe)
-                    ' The queued index covers the whole list, so the page start is subtracted. On
-                    ' page 1 with 48 per page, index 50 maps to button 2.
-                    UpdateIndex(i - (_ItemsPerPage * _pageIndex), pe, bm)
+        ' The worker keeps the queue and token of the page that started it.
+        Dim token = cancel.Token, queue = ItemQueue
+        Try
+            Do While True
+                Dim pe As T2
+                Dim i As Integer = -1
+                If queue.TryDequeue(i) Then
+                    pe = Await _client.GetResourceByUrlAsync(Of T2)(_Items(i).Url, token)
+                    If _onGetSprite IsNot Nothing Then
+                        Dim bm = Await _onGetSprite(pe)
+                        ' The queued index covers the whole list, so the page start is subtracted. On
+                        ' page 1 with 48 per page, index 50 maps to button 2. Buttons are changed on
+                        ' the UI thread, and only while their page is still shown.
+                        ui.Send(Sub(state) If Not token.IsCancellationRequested Then UpdateIndex(i - (_ItemsPerPage * _pageIndex), pe, bm), Nothing)
+                    Else
+                        ui.Send(Sub(state) If Not token.IsCancellationRequested Then UpdateIndex(i - (_ItemsPerPage * _pageIndex), pe, Nothing), Nothing)
+                    End If
                 Else
-                    UpdateIndex(i - (_ItemsPerPage * _pageIndex), pe, Nothing)
+                    ' An empty queue ends the worker. LoadPage starts a new one whenever the page
+                    ' changes.
+                    _stop = True
                 End If
-            Else
-                ' An empty queue ends the worker. LoadPage starts a new one whenever the page
-                ' changes.
-                _stop = True
-            End If
-            If _stop Then Exit Do
-        Loop
-
+                If _stop OrElse token.IsCancellationRequested Then Exit Do
+            Loop
+        Catch ex As Exception When Not (token.IsCancellationRequested OrElse IsDisposed)
+            MsgBox(ex.Message)
+        Catch
+            ' The page changed or was closed under the worker.
+        End Try
     End Sub
 
     Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click

@@ -11,6 +11,10 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
     Dim work As Thread
 
     Dim cancel As New CancellationTokenSource
+    ''' <summary>
+    ''' The UI thread's context, which the worker hands the buttons' updates to.
+    ''' </summary>
+    Private ReadOnly ui As SynchronizationContext = SynchronizationContext.Current
 
     Public Property ItemsPerPage As Int32 = 48
 
@@ -43,11 +47,11 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
 
     Public Sub LoadList(l As List(Of PokeApiNet.BasicNamedApiResource))
 
-        If _Items IsNot Nothing Then _Items.Clear()
+        ' The list shown before is emptied, unless the caller passes that same list again.
+        If _Items IsNot Nothing AndAlso _Items IsNot l Then _Items.Clear()
         _Items = l
-        ' The count is taken only while it is still zero, so later lists keep the page count of
-        ' the first one.
-        If _ItemCount = 0 Then _ItemCount = l.Count
+        ' Each list sets the page count.
+        _ItemCount = l.Count
         LoadPage()
     End Sub
 
@@ -59,8 +63,9 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
 
     Private Sub LoadPage()
         ' The worker is stopped and gets a fresh queue and token before the buttons it fills in
-        ' are removed.
+        ' are removed. Cancelling stops the previous worker's request and its updates.
         _stop = True
+        cancel.Cancel()
         If work IsNot Nothing Then work.Abort()
         ItemQueue = New ConcurrentQueue(Of Integer)
         cancel = New CancellationTokenSource
@@ -74,6 +79,9 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
             If existing Is Nothing Then Exit Do
             existing.Dispose()
             pnlScroll.Controls.Remove(existing)
+            ' Each button has fonts of its own, made in LoadItem.
+            existing.Font.Dispose()
+            existing.GenusFont.Dispose()
         Loop Until existing Is Nothing
 
         Dim pb As Rectangle
@@ -170,8 +178,8 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
             pm.PokemonImage = itemImage
             pm.Tag = item
             pm.Invalidate()
-        Catch
-            'control was probably disposed
+        Catch When IsDisposed
+            'control was disposed
         End Try
     End Sub
     Private Sub ItemClick(sender As Object, e As EventArgs)
@@ -231,34 +239,44 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
     Private Async Sub LookingForWork()
 
         Dim cPoke As Integer
+        ' The worker keeps the queue and token of the page that started it.
+        Dim token = cancel.Token, queue = ItemQueue
 
-        Do
+        Try
+            Do
 
-            ' -1 marks no item taken this pass.
-            cPoke = -1
+                ' -1 marks no item taken this pass.
+                cPoke = -1
 
-            If ItemQueue.TryDequeue(cPoke) Then
+                If queue.TryDequeue(cPoke) Then
 
-                Dim p = Await _client.GetResourceByUrlAsync(Of T3)(_Items(cPoke).Url, cancel.Token)
-                If _onGetSprite IsNot Nothing Then
+                    Dim p = Await _client.GetResourceByUrlAsync(Of T3)(_Items(cPoke).Url, token)
+                    ' Buttons are changed on the UI thread, and only while their page is still shown.
+                    If _onGetSprite IsNot Nothing Then
 
-                    UpdateIndex(cPoke - _ItemsPerPage * _pageIndex, p, Await _onGetSprite(p))
+                        Dim sprite = Await _onGetSprite(p)
+                        ui.Send(Sub(state) If Not token.IsCancellationRequested Then UpdateIndex(cPoke - _ItemsPerPage * _pageIndex, p, sprite), Nothing)
+
+                    Else
+
+                        ui.Send(Sub(state) If Not token.IsCancellationRequested Then UpdateIndex(cPoke - _ItemsPerPage * _pageIndex, p, Nothing), Nothing)
+
+                    End If
+
 
                 Else
-
-                    UpdateIndex(cPoke - _ItemsPerPage * _pageIndex, p, Nothing)
-
+                    ' The loop ends once the queue is empty.
+                    _stop = True
                 End If
 
+                If _stop OrElse token.IsCancellationRequested Then Exit Do
 
-            Else
-                ' The loop ends once the queue is empty.
-                _stop = True
-            End If
-
-            If _stop Then Exit Do
-
-        Loop
+            Loop
+        Catch ex As Exception When Not (token.IsCancellationRequested OrElse IsDisposed)
+            MsgBox(ex.Message)
+        Catch
+            ' The page changed or was closed under the worker.
+        End Try
     End Sub
 
 End Class

@@ -65,6 +65,8 @@ Public Class PokeDex_NewsArticle
 
     Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
         MyBase.OnMouseMove(e)
+        ' A card with no article has nothing to point at.
+        If _Article Is Nothing Then Return
 
         Dim hand As Boolean = False
         Dim hotThing As ThingsThatCanBeHot = ThingsThatCanBeHot.None
@@ -95,7 +97,8 @@ Public Class PokeDex_NewsArticle
     Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
         MyBase.OnMouseClick(e)
         ' Only a hot author opens the author page. A click anywhere else on the card opens the
-        ' article.
+        ' article; a card with no article opens nothing.
+        If _Article Is Nothing Then Return
         If Me.Hot = ThingsThatCanBeHot.Author Then
             OpenInBrowser(Me._Article.AuthorLink.ToString())
         Else
@@ -127,6 +130,7 @@ Public Class PokeDex_NewsArticle
         Me._ThumbRect = Rectangle.Empty
         Me._DateRect = Rectangle.Empty
         Me._TitleRect = Rectangle.Empty
+        Me._ContentRect = Rectangle.Empty
         Me._cIconSize = Size.Empty
 
         MyBase.OnResize(e)
@@ -169,7 +173,7 @@ Public Class PokeDex_NewsArticle
                     ' thumbnail and zero padding, it is 280 - 110 = 170.
                     Me._TitleRect = New Rectangle(Me.Padding.Left,
                                                   Me.Padding.Top,
-                                                  Me.Width - (Me.ThumbNailRect.Width - Me.Padding.Right),
+                                                  Me.Width - (Me.ThumbNailRect.Width + Me.Padding.Right),
                                                   36)
             End Select
             Return Me._TitleRect
@@ -188,7 +192,7 @@ Public Class PokeDex_NewsArticle
                     Me._ContentRect = New Rectangle(
                         Me.Padding.Left,
                         Me.Padding.Top + 36,
-                        Me.Width - (Me.ThumbNailRect.Width - Me.Padding.Right),
+                        Me.Width - (Me.ThumbNailRect.Width + Me.Padding.Right),
                         Me.Height - Me.Padding.Vertical - Me.StatBar1.Height - 32
                     )
             End Select
@@ -408,9 +412,13 @@ Public Class PokeDex_NewsArticle
                 Using sf As New StringFormat With {.FormatFlags = StringFormatFlags.FitBlackBox Or StringFormatFlags.LineLimit, .Trimming = StringTrimming.EllipsisCharacter}
                     If Not TitleRect.IsEmpty Then
                         If Me.Hot = ThingsThatCanBeHot.Title Then
-                            e.Graphics.DrawString(.Title, New Font(Me.Font, FontStyle.Bold Or FontStyle.Underline), b, TitleRect, sf)
+                            Using f As New Font(Me.Font, FontStyle.Bold Or FontStyle.Underline)
+                                e.Graphics.DrawString(.Title, f, b, TitleRect, sf)
+                            End Using
                         Else
-                            e.Graphics.DrawString(.Title, New Font(Me.Font, FontStyle.Bold), b, TitleRect, sf)
+                            Using f As New Font(Me.Font, FontStyle.Bold)
+                                e.Graphics.DrawString(.Title, f, b, TitleRect, sf)
+                            End Using
                         End If
                     End If
                     If Not Me.ContentRect.IsEmpty Then
@@ -431,7 +439,9 @@ Public Class PokeDex_NewsArticle
 
                     If Not Me.AuthorNameRect(e.Graphics).IsEmpty Then
                         If Me.Hot = ThingsThatCanBeHot.Author Then
-                            e.Graphics.DrawString(.AuthorName, New Font(Me.SmallFont, FontStyle.Underline), b, Me.AuthorNameRect(e.Graphics), sf)
+                            Using f As New Font(Me.SmallFont, FontStyle.Underline)
+                                e.Graphics.DrawString(.AuthorName, f, b, Me.AuthorNameRect(e.Graphics), sf)
+                            End Using
                         Else
                             e.Graphics.DrawString(.AuthorName, Me.SmallFont, b, Me.AuthorNameRect(e.Graphics), sf)
                         End If

@@ -167,6 +167,10 @@ Partial Public Class PokeDex_PokeDex
     Public Event SelectedPokemonChanged As EventHandler(Of PokemonArgs)
     Private work As Thread
     Private cancel As New Threading.CancellationTokenSource
+    ''' <summary>
+    ''' The UI thread's context, which the worker hands the tiles' updates to.
+    ''' </summary>
+    Private ReadOnly ui As SynchronizationContext = SynchronizationContext.Current
 
     Public Shared Async Function CreateFromQuery(client As PokeApiClient, searchQuery As String) As Task(Of PokeDex_PokeDex)
         Dim p As GraphQL.GraphQLResult = Await GraphQL.PostAsync(New GraphQL.GraphQLObject With {
@@ -252,6 +256,8 @@ Partial Public Class PokeDex_PokeDex
         Me._graph = results
         Me._client = client
         _stop = True
+        ' Cancelling stops the previous worker's requests and keeps it from updating these tiles.
+        cancel.Cancel()
         If Me.work IsNot Nothing Then
             Me.work.Abort()
         End If
@@ -272,6 +278,9 @@ Partial Public Class PokeDex_PokeDex
             If Item Is Nothing Then Exit Do
             Item.Dispose()
             pnlScroll.Controls.Remove(Item)
+            ' Each tile has fonts of its own, made in LoadItem.
+            Item.Font.Dispose()
+            Item.GenusFont.Dispose()
         Loop
 
         If results Is Nothing Then Exit Sub
@@ -372,36 +381,41 @@ Partial Public Class PokeDex_PokeDex
 
 
     ''' <summary>
-    ''' Runs on its own thread and takes indices one at a time until the queue is empty or _stop is
-    ''' set. Any exception, cancellation included, ends the loop and is shown in a message box.
+    ''' Runs on its own thread and takes indices one at a time until the queue is empty, _stop is
+    ''' set or its page is replaced. Any other exception ends the loop and is shown in a message
+    ''' box.
     ''' </summary>
     Private Async Sub LookingForWork()
+        ' The worker keeps the results, queue and token of the page that started it.
+        Dim token = cancel.Token, queue = workQueue, graph = _graph
         Try
 
 
             Do
                 Dim i = -1
-                If workQueue.TryDequeue(i) Then
+                If queue.TryDequeue(i) Then
                     Dim s As PokemonSpecies = Nothing
-                    If i <> -1 AndAlso _graph IsNot Nothing AndAlso _graph.Items.Count <> 0 Then
-                        s = Await _client.GetResourceAsync(Of PokemonSpecies)(_graph.Items(i).SpeciesID, Me.cancel.Token)
+                    If i <> -1 AndAlso graph IsNot Nothing AndAlso graph.Items.Count <> 0 Then
+                        s = Await _client.GetResourceAsync(Of PokemonSpecies)(graph.Items(i).SpeciesID, token)
                     End If
                     If s IsNot Nothing Then
-                        ' The Pokemon fetched is the one whose id equals the species id.
-                        Dim p = Await _client.GetResourceAsync(Of Pokemon)(s.Id, Me.cancel.Token)
-                        Dim pokeimage = Await _client.GetImageAsync(p.Sprites.Other.OfficialArtwork.FrontDefault, Me.cancel.Token)
-                        ' The page index is read when the result arrives, not when the work was
-                        ' queued.
-                        UpdateIndex(i - _ItemsPerPage * _pageIndex, s, p, pokeimage)
+                        ' The Pokemon fetched is the listed entry, which for an alternate form is
+                        ' not the one whose id equals the species id.
+                        Dim p = Await _client.GetResourceAsync(Of Pokemon)(graph.Items(i).PokemonId, token)
+                        Dim pokeimage = Await _client.GetImageAsync(p.Sprites.Other.OfficialArtwork.FrontDefault, token)
+                        ' Tiles are changed on the UI thread, and only while their page is still
+                        ' shown, so the page index read there is the one the work was queued for.
+                        ui.Send(Sub(state) If Not token.IsCancellationRequested Then UpdateIndex(i - _ItemsPerPage * _pageIndex, s, p, pokeimage), Nothing)
                     End If
                 Else
                     _stop = True
                 End If
-                If _stop Then Exit Do
+                If _stop OrElse token.IsCancellationRequested Then Exit Do
             Loop
-        Catch ex As Exception
+        Catch ex As Exception When Not (token.IsCancellationRequested OrElse IsDisposed)
             MsgBox(ex.Message)
-
+        Catch
+            ' The page changed or was closed under the worker.
         End Try
     End Sub
 
@@ -476,7 +490,8 @@ Partial Public Class PokeDex_PokeDex
             If wq = "" Then
                 wq = "pokemon_v2_pokemonspecy: {generation_id: {_eq: " & _gen & "}}"
             Else
-                wq &= " _and: {pokemon_v2_pokemonspecy: {generation_id: {_eq: " & _gen & "}}}"
+                ' The generation joins the types' _and list, as a where object takes each key once.
+                wq = wq.TrimEnd("]"c) & ",{pokemon_v2_pokemonspecy: {generation_id: {_eq: " & _gen & "}}}]"
             End If
         End If
         searchQuery = "query pokeDexQuery {

@@ -57,11 +57,15 @@ Partial Public Class PokeDex_Pokemon
                 ChildControl.value = 0
             ElseIf TypeOf ChildControl Is FlowLayoutPanel Then
                 ' Clearing raises ControlRemoved for each evolution item, which unhooks its
-                ' PokemonClick handler.
+                ' PokemonClick handler. The removed items are then freed.
+                Dim removed = DirectCast(ChildControl, Control).Controls.Cast(Of Control).ToArray
                 ChildControl.controls.clear
+                For Each item In removed : item.Dispose() : Next
             ElseIf TypeOf ChildControl Is TableLayoutPanel Then
                 With DirectCast(ChildControl, TableLayoutPanel)
+                    Dim removed = .Controls.Cast(Of Control).ToArray
                     .Controls.Clear()
+                    For Each item In removed : item.Dispose() : Next
                     ' RowCount goes back to 0 so the row arithmetic in LoadPokemon starts from an
                     ' empty table.
                     .RowCount = 0
@@ -605,8 +609,8 @@ Partial Public Class PokeDex_Pokemon
             Dim cancellationTokenSource As New Threading.CancellationTokenSource()
             ' SelectedValue is the ability's Url because ValueMember is "Url".
             Dim ability = Await Me._client.GetResourceByUrlAsync(Of PokeApiNet.Ability)(Me.lstAbilities.SelectedValue, cancellationTokenSource.Token)
-            ' First throws InvalidOperationException when the ability has no English effect entry.
-            Me.lblAbilityDesc.Text = ability.EffectEntries.Where(Function(n) n.Language.Name = "en").First.ShortEffect
+            ' An ability with no English effect entry shows no description.
+            Me.lblAbilityDesc.Text = ability.EffectEntries.Where(Function(n) n.Language.Name = "en").FirstOrDefault?.ShortEffect
         End If
     End Sub
 

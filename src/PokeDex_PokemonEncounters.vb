@@ -48,11 +48,17 @@ Partial Public Class PokeDex_PokemonEncounters
         Protected Overrides Sub OnFontChanged(e As EventArgs)
             MyBase.OnFontChanged(e)
             ' SmallFont is assigned only here, so OnPaint needs a font change to have happened
-            ' first. For a 9.75 pt font it is 7.3125 pt.
+            ' first. For a 9.75 pt font it is 7.3125 pt. The one it replaces is freed.
+            Me.SmallFont?.Dispose()
             Me.SmallFont = New Font(Me.Font.FontFamily, CSng(Me.Font.SizeInPoints * 0.75))
         End Sub
 
         Public Property SmallFont As Font
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then Me.SmallFont?.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
 
         Protected Overrides Sub OnPaintBackground(e As PaintEventArgs)
             MyBase.OnPaintBackground(e)
@@ -128,9 +134,11 @@ Partial Public Class PokeDex_PokemonEncounters
             Dim h As Integer = 20
             For Each vid In ec.Details
                 For Each e2 In vid.EncounterDetails
-                    ' Each detail reserves 5 + 2 * h = 45 px. With a zero top padding and two
-                    ' details, y is 2 + 90 = 92, which Math.Max raises to 100.
+                    ' Each detail reserves 5 + 2 * h = 45 px, and one more row of h when it has
+                    ' conditions, as OnPaint draws it. With a zero top padding and two details
+                    ' without conditions, y is 2 + 90 = 92, which Math.Max raises to 100.
                     y += (5 + (h * 2))
+                    If e2.ConditionValues.Count <> 0 Then y += h
                 Next
             Next
 

@@ -71,7 +71,7 @@ Partial Public Class PokeDex_Splash
         e.Graphics.DrawImage(My.Resources.Resources.Pokedex_logo, logoRect)
         e.Graphics.DrawImage(My.Resources.Resources.V3, V3Rect)
         Using b As New SolidBrush(Color.Black)
-            Using sf As New StringFormat()
+            Using sf As New StringFormat(), small As New Font(Me.Font.FontFamily, Me.Font.SizeInPoints * 0.75!), large As New Font(Me.Font.FontFamily, Me.Font.SizeInPoints * 1.8!, FontStyle.Bold, GraphicsUnit.Pixel)
                 sf.Alignment = StringAlignment.Center
                 sf.LineAlignment = StringAlignment.Center
                 sf.FormatFlags = StringFormatFlags.NoClip Or StringFormatFlags.NoWrap
@@ -80,14 +80,14 @@ Partial Public Class PokeDex_Splash
                                       & "Programmed by TaldaRix Software" & vbNewLine _
                                       & "News feed provided by bulbagarden.net" & vbNewLine _
                                       & vbNewLine _
-                                      & "Pokémon © 2002–2023 Pokémon © 1995–2023 Nintendo/Creatures Inc./GAME FREAK inc. TM, ® and Pokémon character names are trademarks of Nintendo. No copyright or trademark infringement is intended.", New Font(Me.Font.FontFamily, Me.Font.SizeInPoints * 0.75!), b, New Rectangle(10, 360, Me.Width - 20, 130))
+                                      & "Pokémon © 2002–2023 Pokémon © 1995–2023 Nintendo/Creatures Inc./GAME FREAK inc. TM, ® and Pokémon character names are trademarks of Nintendo. No copyright or trademark infringement is intended.", small, b, New Rectangle(10, 360, Me.Width - 20, 130))
                 sf.Alignment = StringAlignment.Center
                 ' LoadingComplete calls Invalidate, so this prompt switches as soon as the flag
                 ' changes.
                 If _loadComplete Then
-                    e.Graphics.DrawString("Click to Start!", New Font(Me.Font.FontFamily, Me.Font.SizeInPoints * 1.8!, FontStyle.Bold, GraphicsUnit.Pixel), b, New Rectangle(0, 300, Me.Width, 32), sf)
+                    e.Graphics.DrawString("Click to Start!", large, b, New Rectangle(0, 300, Me.Width, 32), sf)
                 Else
-                    e.Graphics.DrawString("Loading...", New Font(Me.Font.FontFamily, Me.Font.SizeInPoints * 1.8!, FontStyle.Bold, GraphicsUnit.Pixel), b, New Rectangle(0, 300, Me.Width, 32), sf)
+                    e.Graphics.DrawString("Loading...", large, b, New Rectangle(0, 300, Me.Width, 32), sf)
                 End If
             End Using
         End Using

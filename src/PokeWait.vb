@@ -30,7 +30,9 @@ Public Class PokeWait
 
     Protected Overrides Sub OnVisibleChanged(e As EventArgs)
         MyBase.OnVisibleChanged(e)
-        Me.Enabled = Me.Visible
+        ' A hidden parent hides this control too without its own state changing, so only a change
+        ' seen while the parent is shown follows through.
+        If Me.Parent Is Nothing OrElse Me.Parent.Visible Then Me.Enabled = Me.Visible
 
     End Sub
 

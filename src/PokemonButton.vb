@@ -151,7 +151,7 @@ Public Class PokemonButton
             ' wider than the control starts at the left edge.
             e.Graphics.DrawImage(_PokemonImage, New Rectangle(Math.Max(0, ClientRectangle.Width - img.Width), img.Y, img.Width, img.Height), New Rectangle(Point.Empty, _PokemonImage.Size), GraphicsUnit.Pixel)
         End If
-        Using sf As New StringFormat()
+        Using sf As New StringFormat(), bold As New Font(GenusFont, FontStyle.Bold), boldItalic As New Font(GenusFont, FontStyle.Bold + FontStyle.Italic)
             sf.Alignment = StringAlignment.Far
             sf.LineAlignment = StringAlignment.Near
             sf.FormatFlags = StringFormatFlags.NoClip Or StringFormatFlags.NoWrap
@@ -159,14 +159,14 @@ Public Class PokemonButton
             Using fg As New SolidBrush(ForeColor)
                 ' The row height is GenusFont.Size * 1.5, converted to an integer when the
                 ' Rectangle is built.
-                If PokeIndex > 0 Then e.Graphics.DrawString("#" & Format(PokeIndex, "000"), New Font(GenusFont, FontStyle.Bold), fg, New Rectangle(ClientRectangle.Width - 128, ( _
+                If PokeIndex > 0 Then e.Graphics.DrawString("#" & Format(PokeIndex, "000"), bold, fg, New Rectangle(ClientRectangle.Width - 128, ( _
                                          Padding.Top), 128, GenusFont.Size * 1.5), sf)
                 If Not String.IsNullOrEmpty(Genus) Then e.Graphics.DrawString(Genus, GenusFont, fg, New Rectangle(ClientRectangle.Width - 220, ( _
                                          Padding.Top + 38), 220, GenusFont.Size * 1.5), sf)
             End Using
             If Not String.IsNullOrEmpty(_RomanGen) Then
                 Using fg As New SolidBrush(Color.OrangeRed)
-                    e.Graphics.DrawString(_RomanGen, New Font(GenusFont, FontStyle.Bold), fg, GenerationRect, sf)
+                    e.Graphics.DrawString(_RomanGen, bold, fg, GenerationRect, sf)
                 End Using
             End If
             ' The same StringFormat is reused for the badges, so the alignment is reset to centred
@@ -203,7 +203,7 @@ Public Class PokemonButton
             End If
             If p IsNot Nothing Then
                 Using fg As New SolidBrush(Color.Gold)
-                    e.Graphics.DrawString(Join(p, vbNewLine), New Font(GenusFont, FontStyle.Bold + FontStyle.Italic), fg, _legendaryPoint, sf)
+                    e.Graphics.DrawString(Join(p, vbNewLine), boldItalic, fg, _legendaryPoint, sf)
                 End Using
             End If
         End Using

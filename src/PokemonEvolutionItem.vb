@@ -22,16 +22,21 @@ Partial Class PokemonEvolutionItem
         End Get
         Set(ByVal value As Font)
             _fontSmall = value
+            _tinyFont?.Dispose()
+            _tinyFont = Nothing
             Invalidate()
         End Set
     End Property
 
+    Private _tinyFont As Font
     ''' <summary>
-    ''' Each read builds a new Font at three quarters of the size, so 8pt gives 6pt.
+    ''' A Font at three quarters of the small font's size, so 8pt gives 6pt. It is built on the
+    ''' first read after FontSmall is set, and kept.
     ''' </summary>
     Public ReadOnly Property tinyFont() As Font
         Get
-            Return New Font(_fontSmall.FontFamily, _fontSmall.SizeInPoints * 0.75F)
+            If _tinyFont Is Nothing Then _tinyFont = New Font(_fontSmall.FontFamily, _fontSmall.SizeInPoints * 0.75F)
+            Return _tinyFont
         End Get
     End Property
 
@@ -168,6 +173,8 @@ Partial Class PokemonEvolutionItem
 
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
         MyBase.OnPaint(e)
+        ' A control built without its Pokémon has no stages to draw.
+        If PokemonOrdered Is Nothing Then Return
 
 
         ' A type badge is 38 by 18. The 18 matches the height taken off rectT around each name.
@@ -323,6 +330,7 @@ Partial Class PokemonEvolutionItem
                 End If
             End Using
         End Using
+        sfCenter.Dispose()
     End Sub
 
     ''' <summary>

@@ -63,22 +63,26 @@ Public Class PokemonImage
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
         MyBase.OnPaint(e)
 
-        Dim iSize = My.Resources.Pokeball_Overlay_Centered.Size
+        ' Each read of the resource makes a new Bitmap, so it is read once and freed after use.
+        Dim emblem = My.Resources.Pokeball_Overlay_Centered
+        Dim iSize = emblem.Size
         Dim rect = RoundedButton.ScaleRect(iSize, New Rectangle(0, 0, Me.Width, Me.Height), iSize)
 
         ' The emblem is drawn first so the artwork lands on top of it. The offset centres it: with
         ' Width 100 and a fitted width of 80, it starts 10 pixels in.
-        e.Graphics.DrawImage(My.Resources.Pokeball_Overlay_Centered,
+        e.Graphics.DrawImage(emblem,
                              New RectangleF(rect.Left + Math.Abs(Width / 2.0F - rect.Width / 2), rect.Top + Math.Abs(Height / 2.0F - rect.Height / 2), rect.Width, rect.Height),
                              New RectangleF(Point.Empty, iSize),
                              GraphicsUnit.Pixel)
+        emblem.Dispose()
         If _pImage IsNot Nothing Then
             'Draw pokemon image
             iSize = _pImage.Size
-            ' The bottom 19 pixels are left out so the artwork does not cover the caption.
+            ' The bottom 19 pixels are left out so the artwork does not cover the caption, and it
+            ' is centred on the height above them.
             rect = RoundedButton.ScaleRect(iSize, New Rectangle(0, 0, Me.Width, Me.Height - 19), New SizeF(96, 96))
             e.Graphics.DrawImage(_pImage,
-                                 New RectangleF(rect.Left + (Width / 2.0F - rect.Width / 2), rect.Top + (Height / 2.0F - rect.Height / 2), rect.Width, rect.Height),
+                                 New RectangleF(rect.Left + (Width / 2.0F - rect.Width / 2), rect.Top + ((Height - 19) / 2.0F - rect.Height / 2), rect.Width, rect.Height),
                                  New RectangleF(Point.Empty, iSize),
                                  GraphicsUnit.Pixel)
         End If

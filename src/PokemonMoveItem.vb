@@ -95,7 +95,9 @@ Public Class PokemonMoveItem
                 sf.LineAlignment = StringAlignment.Near
                 sf.Alignment = StringAlignment.Near
 
-                e.Graphics.DrawString(moveData.NameFormatted, New Font(Me.Font, FontStyle.Bold), b, New PointF(34, 2))
+                Using bold As New Font(Me.Font, FontStyle.Bold)
+                    e.Graphics.DrawString(moveData.NameFormatted, bold, b, New PointF(34, 2))
+                End Using
                 ' Power, accuracy and PP are anchored to the right edge so they line up across
                 ' rows. A missing power shows "---" and missing PP shows "0".
                 e.Graphics.DrawString(If(moveData.Power.HasValue, moveData.Power.Value, "---"), Me.Font, b, New Point(Width - 100, 2))
@@ -137,17 +139,23 @@ Public Class PokemonMoveItem
     ''' </summary>
     Protected Overrides Async Sub OnMouseClick(e As MouseEventArgs)
         MyBase.OnMouseClick(e)
+        ' Before LoadItem has been called, the badges are not drawn and clicks do nothing.
+        If _moveData Is Nothing Then Return
 
         If buttonTypeRect.Contains(e.Location) Then
             Dim ts As New Threading.CancellationTokenSource()
             ' This fetches the type's own damage class and shows its English description. If the
-            ' type has none, nothing is shown.
-            Dim typeData = Await _client.GetResourceByUrlAsync(Of PokeApiNet.Type)(_moveData.Type.Url, ts.Token)
-            If typeData.MoveDamageClass IsNot Nothing Then
-                Dim dmg = Await _client.GetResourceByUrlAsync(Of MoveDamageClass)(typeData.MoveDamageClass.Url, ts.Token)
+            ' type has none, nothing is shown; a failed request shows its error.
+            Try
+                Dim typeData = Await _client.GetResourceByUrlAsync(Of PokeApiNet.Type)(_moveData.Type.Url, ts.Token)
+                If typeData.MoveDamageClass IsNot Nothing Then
+                    Dim dmg = Await _client.GetResourceByUrlAsync(Of MoveDamageClass)(typeData.MoveDamageClass.Url, ts.Token)
 
-                MsgBox(dmg.Descriptions.Where(Function(a) a.Language.Name = "en").FirstOrDefault.Description)
-            End If
+                    MsgBox(dmg.Descriptions.Where(Function(a) a.Language.Name = "en").FirstOrDefault.Description)
+                End If
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
         End If
         If buttonClassRect.Contains(e.Location) Then
             ' Any damage class name other than these three shows no message.

@@ -127,11 +127,11 @@ Public Class RadioHeader
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)>
     Property [Checked] As Boolean
         Set(value As Boolean)
-            ' This header is set first, then siblings are cleared. Setting False does not check
-            ' any other header. CheckChanged fires for every sibling, even one that was already
-            ' unchecked.
+            ' This header is set first, then siblings are cleared when it is checked. Setting False
+            ' leaves the other headers as they are. CheckChanged fires for every sibling, even one
+            ' that was already unchecked.
             InternalChecked = value
-            If Me.Parent IsNot Nothing Then
+            If value AndAlso Me.Parent IsNot Nothing Then
                 For Each ctrl As RadioHeader In Me.Parent.Controls.OfType(Of RadioHeader).Where(Function(a) a IsNot Me)
                     ctrl.InternalChecked = False
                     ctrl.Invalidate()

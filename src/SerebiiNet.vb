@@ -372,7 +372,7 @@ Public Class SerebiiNet
                 '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
                 '                        HOENN - Frlg/e                           -
                 '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-                .Add("generation-vi", "hoenn", "https://bulbapedia.bulbagarden.net/wiki/File:Hoenn_ORAS_Map.png")
+                .Add("generation-vi", "hoenn", "https://archives.bulbagarden.net/media/upload/8/80/Hoenn_ORAS_Map.png")
                 .Add("generation-iii", "hoenn", "https://archives.bulbagarden.net/media/upload/1/1f/Hoenn_RSE_Map.png")
                 ' Only this run of floors up to "mt-pyre-4f", plus "mt-pyre-outside" and
                 ' "mt-pyre-summit", are generation-vi. Most other Hoenn lines are generation-iii,
@@ -899,7 +899,7 @@ Public Class SerebiiNet
                 .Add("generation-v", "unova", "virbank-complex-inner", "https://www.serebii.net/pokearth/maps/unova/78-inside.png")
                 .Add("generation-v", "unova", "reversal-mountain", "https://www.serebii.net/pokearth/maps/unova/86.png")
                 .Add("generation-v", "unova", "reversal-mountain-unknown-area-48", "") '',fit canon but it doesn't exist in the game
-                .Add("generation-v", "unova", "reversal-mountain-unknown-area-49", "g") '',fit canon but it doesn't exist in the game
+                .Add("generation-v", "unova", "reversal-mountain-unknown-area-49", "") '',fit canon but it doesn't exist in the game
                 .Add("generation-v", "unova", "reversal-mountain-unknown-area-50", "") '',fit canon but it doesn't exist in the game
                 .Add("generation-v", "unova", "reversal-mountain-unknown-area-51", "") '',fit canon but it doesn't exist in the game
                 .Add("generation-v", "unova", "reversal-mountain-unknown-area-52", "") '',fit canon but it doesn't exist in the game

@@ -1,5 +1,9 @@
 Public Class frmPokedex
     Private pokeClient As New PokeApiClient
+    ''' <summary>
+    ''' The request of the latest selection; a new selection cancels the one before.
+    ''' </summary>
+    Private selection As New System.Threading.CancellationTokenSource
 
     Private Sub frmPokedex_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' DisplayMember and ValueMember are set before DataSource, so the list shows each name and
@@ -38,10 +42,20 @@ Public Class frmPokedex
         ' Clearing first hides the previous index while the request runs. It also leaves the
         ' region box blank when Region is Nothing.
         ClearScreen()
+        selection.Cancel()
         Dim cts As New System.Threading.CancellationTokenSource
-        Dim pokedex As Pokedex = Await pokeClient.GetResourceByUrlAsync(Of Pokedex)(CStr(cboPokedexRegions.SelectedValue), cts.Token)
+        selection = cts
+        Dim pokedex As Pokedex = Nothing
+        Try
+            pokedex = Await pokeClient.GetResourceByUrlAsync(Of Pokedex)(CStr(cboPokedexRegions.SelectedValue), cts.Token)
+        Catch ex As Exception When Not cts.IsCancellationRequested
+            MsgBox(ex.Message)
+        Catch
+            ' A later selection cancelled this one.
+        End Try
 
-        If pokedex Is Nothing = False Then
+        ' Only the latest selection fills the form.
+        If pokedex Is Nothing = False AndAlso Not cts.IsCancellationRequested Then
             With pokedex
                 txtCount.Text = .PokemonEntries.Count
                 txtId.Text = .Id

@@ -1,7 +1,7 @@
 ' Stand-in server: answers every request from the data files in data/ and the request itself.
 '   /api/v2/{endpoint}/            a page of the endpoint's list (limit, offset)
 '   /api/v2/{endpoint}/{id|name}/  one resource
-'   /graphql/v1beta                the pokemon_v2_pokemon queries of the Pokédex list
+'   /graphql/v1beta                the pokemon_v2_pokemon queries of the Pokédex list; a key named twice in one object is refused
 '   /news/                         the news site's front page, built from data/news.json
 '   any picture address in data    a blank PNG
 Imports System.IO
@@ -84,7 +84,12 @@ Public Class StandInServer
                 End If
             ElseIf path = "/graphql/v1beta" AndAlso request.HttpMethod = "POST" Then
                 Using reader As New StreamReader(request.InputStream)
-                    SendJson(context, New JObject From {{"data", New JObject From {{"pokemon_v2_pokemon", PokemonQuery(CStr(JObject.Parse(reader.ReadToEnd)("query")))}}}})
+                    Dim query = CStr(JObject.Parse(reader.ReadToEnd)("query"))
+                    If RepeatsAKey(query) Then
+                        SendJson(context, New JObject From {{"errors", New JArray(New JObject From {{"message", "an input object names a field twice"}})}})
+                    Else
+                        SendJson(context, New JObject From {{"data", New JObject From {{"pokemon_v2_pokemon", PokemonQuery(query)}}}})
+                    End If
                 End Using
             ElseIf path = "/news/" Then
                 Send(context, 200, "text/html", NewsPage())
@@ -143,6 +148,23 @@ Public Class StandInServer
         If generation.Success Then pokemon = pokemon.Where(Function(p) CStr(GenerationId(Species(p))) = generation.Groups(1).Value)
         If Regex.IsMatch(arguments, "id:\s*desc") Then pokemon = pokemon.Reverse
         Return New JArray(pokemon.Select(Function(p) Project(fields, p)))
+    End Function
+
+    ''' <summary>
+    ''' True where one object of the query names a key twice, which a GraphQL server refuses.
+    ''' </summary>
+    Private Shared Function RepeatsAKey(query As String) As Boolean
+        Dim objects As New Stack(Of HashSet(Of String))
+        For Each token As Match In Regex.Matches(query, "[{}]|(\w+)\s*:")
+            If token.Value = "{" Then
+                objects.Push(New HashSet(Of String))
+            ElseIf token.Value = "}" Then
+                objects.Pop()
+            ElseIf objects.Count > 0 AndAlso Not objects.Peek.Add(token.Groups(1).Value) Then
+                Return True
+            End If
+        Next
+        Return False
     End Function
 
     Private Class Field
