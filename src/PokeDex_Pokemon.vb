@@ -3,6 +3,10 @@ Partial Public Class PokeDex_Pokemon
 
     Private _client As PokeApiNet.PokeApiClient
     Private _loadedPokemon As PokeApiNet.Pokemon
+    ''' <summary>
+    ''' The token source of the latest fill of the move list; an earlier fill stops adding moves.
+    ''' </summary>
+    Private movesFill As Threading.CancellationTokenSource
     Sub New()
         ' This call is required by the designer.
         InitializeComponent()
@@ -212,6 +216,7 @@ Partial Public Class PokeDex_Pokemon
         Me._client = client
 
         Dim cancellationTokenSource As New Threading.CancellationTokenSource()
+        movesFill = cancellationTokenSource
 
         If request IsNot Nothing Then
             Dim pokemon = request
@@ -283,6 +288,7 @@ Partial Public Class PokeDex_Pokemon
                     ' Every grouped move is fetched before the tab filter is checked, one awaited
                     ' request at a time.
                     Dim pokeMove = Await _client.GetResourceByUrlAsync(Of PokeApiNet.Move)(moveEntry.Move.Url, cancellationTokenSource.Token)
+                    If movesFill IsNot cancellationTokenSource Then Continue For
 
                     ' A move is shown when any of its learn methods matches the checked tab.
                     ' Methods other than level-up, egg and machine count as Other.
@@ -620,6 +626,7 @@ Partial Public Class PokeDex_Pokemon
         If Me._loadedPokemon Is Nothing OrElse Not sender.checked Then Exit Sub
 
         Dim cancellationTokenSource As New Threading.CancellationTokenSource()
+        movesFill = cancellationTokenSource
 
         Dim pokemonMoves As New ArrayList()
         Dim moveItems As New Dictionary(Of Integer, PokeApiNet.PokemonMove())
@@ -666,6 +673,7 @@ Partial Public Class PokeDex_Pokemon
                     End Select
                 Next
                 Dim pokeMove = Await Me._client.GetResourceByUrlAsync(Of PokeApiNet.Move)(moveEntry.Move.Url, cancellationTokenSource.Token)
+                If movesFill IsNot cancellationTokenSource Then Exit Sub
 
                 If (Me.rdoLevel.Checked And _levelUp) _
                     OrElse (Me.rdoEgg.Checked And _egg) _

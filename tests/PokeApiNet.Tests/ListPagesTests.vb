@@ -22,6 +22,36 @@ Public Class ListPagesTests
     End Sub
 
     <Fact>
+    Public Sub PagesChangedWhileLoadingKeepTheirOwnItems()
+        Dim client As New PokeApiClient
+        Dim last = client.GetNamedResourcePage(Of Move)(Nothing).Results.Skip(8).Select(Function(m) m.NameFormatted).ToArray
+        Using moves As New PokeDex_List(Of Move)(client, "Moves") With {.ItemsPerPage = 4}
+            moves.LoadList()
+            WaitFor(Function() moves.pnlScroll.Controls.OfType(Of PokemonButton).Any)
+            moves.Page = 1
+            moves.Page = 2
+            WaitFor(Function() moves.pnlScroll.Controls.OfType(Of PokemonButton).Select(Function(t) t.Text).SequenceEqual(last))
+            Dim tiles = LoadedTiles(moves)
+            Settle()
+            Assert.Equal(last, tiles.Select(Function(t) DirectCast(t.Tag, Move).NameFormatted))
+            ' Twelve moves at four a page: the third page is the last.
+            Assert.False(moves.btnNext.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ALocationListLoadedAgainWithTheSameListKeepsIt()
+        Dim client As New PokeApiClient
+        Dim list = client.GetResource(Of Region)(1).Locations.Select(Function(a) New BasicNamedApiResource With {.Name = a.Name, .Url = a.Url}).ToList
+        Using locations As New PokeDex_ListBase(Of Location)(client, "Kanto Region Locations")
+            locations.LoadList(list)
+            locations.LoadList(list)
+            Assert.Equal(4, list.Count)
+            Assert.Equal(4, LoadedTiles(locations).Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MovePageAilmentLineFollowsTheMoveCategory()
         Dim client As New PokeApiClient
         Dim growl As New PokeDex_Move(client.GetResource(Of Move)(45))
@@ -112,6 +142,14 @@ Public Class ListPagesTests
             Assert.True(cards()(1).Top > cards()(0).Bottom)
             Click(encounters.lblBack)
             Assert.Same(locations, Page(Of PokeDex_ListBase(Of Location))(form))
+
+            ' Gold and Silver each have a detail with a condition, which takes one more row.
+            Click(tiles(3))
+            Dim route = Page(Of PokeDex_PokemonEncounters)(form)
+            WaitFor(Function() route.pnlScroll.Controls.OfType(Of PokeDex_PokemonEncounters.EncounterControl).Any)
+            Dim card = route.pnlScroll.Controls.OfType(Of PokeDex_PokemonEncounters.EncounterControl).Single
+            Assert.Equal({"gold", "silver"}, card.Details.Select(Function(d) d.Version.Name))
+            Assert.True(card.Height >= 2 + 2 * (5 + 20 + 20 + 20))
         End Using
     End Sub
 End Class

@@ -39,6 +39,17 @@ Public Class NewsTests
     End Sub
 
     <Fact>
+    Public Sub TheWaitIndicatorComesBackWithItsList()
+        Using list As New NewsArticleList
+            list.CreateControl()
+            list.Visible = False
+            list.Visible = True
+            Assert.True(list.PokeWait1.Visible)
+            Assert.True(list.PokeWait1.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ACardOpensItsArticleAndItsAuthorTheAuthorsPage()
         Using form = OpenHome()
             Dim card = Page(Of PokeDex_Home)(form).NewsArticleList1.FlowLayoutPanel1.Controls.OfType(Of PokeDex_NewsArticle).First
@@ -51,6 +62,17 @@ Public Class NewsTests
             Assert.Equal(article.AuthorLink.AbsoluteUri, OpenedInBrowser(Sub() Mouse(card, "OnMouseClick", onAuthor)))
             Mouse(card, "OnMouseMove", New Point(2, 2))
             Assert.Equal(article.Href.AbsoluteUri, OpenedInBrowser(Sub() Mouse(card, "OnMouseClick", New Point(2, 2))))
+
+            ' After a resize the excerpt is laid out in the new width, as the title is.
+            card.Width -= 40
+            card.Refresh()
+            Assert.Equal(DirectCast(PrivateField(card, "_TitleRect"), Rectangle).Width, DirectCast(PrivateField(card, "_ContentRect"), Rectangle).Width)
+
+            ' A card with no article takes the pointer and clicks without opening anything.
+            Using blank As New PokeDex_NewsArticle
+                Mouse(blank, "OnMouseMove", New Point(2, 2))
+                Mouse(blank, "OnMouseClick", New Point(2, 2))
+            End Using
         End Using
     End Sub
 End Class

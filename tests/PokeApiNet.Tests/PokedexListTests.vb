@@ -58,6 +58,33 @@ Public Class PokedexListTests
     End Sub
 
     <Fact>
+    Public Sub AFailedListQueryShowsItsErrorOnTheHomePage()
+        Using form = OpenHome()
+            Dim home = Page(Of PokeDex_Home)(form)
+            Dim settings = Global.PokeApiNet.My.MySettings.Default
+            Dim address = settings.GraphQLUrl
+            settings.Item("GraphQLUrl") = Unreachable & "graphql/v1beta"
+            Try
+                AwaitMessageBox(Sub() Click(home.btnPokedex))
+            Finally
+                settings.Item("GraphQLUrl") = address
+            End Try
+            Assert.Same(home, Page(Of PokeDex_Home)(form))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnAlternateFormsTileShowsThatForm()
+        ' Raichu's entry here stands under Pikachu's species, as a form of it would.
+        Dim answer = "{""data"":{""pokemon_v2_pokemon"":[{""id"":26,""order"":26,""name"":""raichu"",""pokemon_species_id"":25,""pokemon_v2_pokemonspecy"":{""generation_id"":1}}]}}"
+        Using dex As New PokeDex_PokeDex(New PokeApiClient, New GraphQL.GraphQLResult With {.OrginalJSON = answer})
+            Dim tile = LoadedTiles(dex).Single
+            Assert.Equal("raichu", DirectCast(tile.Tag, Pokemon).Name)
+            Assert.Equal(Color.FromArgb(255, 206, 74), tile.ButtonColor)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SearchResultsKeepThePreviousValueOfAFieldAnEntryLacks()
         Dim answer = "{""data"":{""pokemon_v2_pokemon"":[" &
             "{""id"":122,""order"":122,""name"":""mr-mime"",""pokemon_species_id"":122,""pokemon_v2_pokemonspecy"":{""generation_id"":1}}," &

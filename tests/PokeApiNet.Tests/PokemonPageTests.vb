@@ -41,6 +41,12 @@ Public Class PokemonPageTests
                 Assert.Equal({"Bug", "Dragon", "Fire", "Flying", "Ghost", "Poison"}, Chips(pokemonPage, "flowBattleMatrix5"))
                 Assert.Equal({"Steel"}, Chips(pokemonPage, "flowBattleMatrix6"))
             End With
+
+            ' Hustle has no English effect, so it shows none.
+            Dim togepi = OpenPokemon(form, 175)
+            Assert.Equal("Hustle", togepi.lstAbilities.Text)
+            Settle()
+            Assert.Equal("", togepi.lblAbilityDesc.Text)
         End Using
     End Sub
 
@@ -60,6 +66,11 @@ Public Class PokemonPageTests
             Assert.Equal({"togepi", "togetic"}, EvolutionNames(togepi))
             Assert.Equal({"Happiness 220"}, PrivateField(togepi, "LevelOrdered"))
             Assert.Empty(OpenPokemon(form, 151).flowEvolutionChain.Controls)
+
+            ' One built without its Pokémon paints nothing.
+            Using blank As New PokemonEvolutionItem, canvas As New Bitmap(100, 100), g = Graphics.FromImage(canvas)
+                blank.GetType.GetMethod("OnPaint", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(blank, {New PaintEventArgs(g, New Rectangle(0, 0, 100, 100))})
+            End Using
         End Using
     End Sub
 
@@ -71,10 +82,25 @@ Public Class PokemonPageTests
             Assert.Equal({"growl", "tackle", "vine-whip", "razor-leaf", "solar-beam"}, moves())
             pokemonPage.rdoEgg.Checked = True
             WaitFor(Function() moves().SequenceEqual({"vine-whip"}))
+            ' A header chosen while the list is still filling for another one.
+            pokemonPage.rdoLevel.Checked = True
             pokemonPage.rdoMachine.Checked = True
             WaitFor(Function() moves().SequenceEqual({"razor-leaf", "solar-beam"}))
+            Settle()
+            Assert.Equal({"razor-leaf", "solar-beam"}, moves())
             pokemonPage.rdoOther.Checked = True
             WaitFor(Function() moves().SequenceEqual({"growl"}))
+            ' Unchecking a header leaves the others as they are.
+            pokemonPage.rdoBaseStats.Checked = False
+            Assert.True(pokemonPage.rdoAbout.Checked)
+
+            ' A type badge whose request fails shows the error.
+            Dim client As New PokeApiClient
+            Dim growl = client.GetResource(Of Move)(45)
+            growl.Type.Url = Unreachable & "api/v2/type/1/"
+            Using row As New PokemonMoveItem(client, growl, 1) With {.Width = 300}
+                AwaitMessageBox(Sub() Mouse(row, "OnMouseClick", New Point(200, 35)))
+            End Using
         End Using
     End Sub
 End Class

@@ -105,6 +105,37 @@ Public Module Ui
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, location.X, location.Y, 0)})
     End Sub
 
+    ''' <summary>
+    ''' Runs action and waits until the program shows a message box, which is then closed.
+    ''' </summary>
+    Public Sub AwaitMessageBox(action As Action)
+        Dim closed = 0
+        Using timer As New Timer With {.Interval = 20}
+            AddHandler timer.Tick, Sub()
+                                       For Each box In Application.OpenForms.OfType(Of Form).Where(Function(f) f.Modal).ToArray
+                                           box.Close()
+                                           closed += 1
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+            WaitFor(Function() closed > 0)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Pumps messages for a while, so that requests still under way can finish.
+    ''' </summary>
+    Public Sub Settle()
+        Dim until = Date.Now.AddMilliseconds(500)
+        WaitFor(Function() Date.Now > until)
+    End Sub
+
+    ''' <summary>
+    ''' An address on this machine where nothing listens.
+    ''' </summary>
+    Public Const Unreachable As String = "http://127.0.0.1:1/"
+
     Public Function PrivateField(target As Object, name As String) As Object
         Return target.GetType.GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(target)
     End Function
