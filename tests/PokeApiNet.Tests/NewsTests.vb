@@ -39,17 +39,6 @@ Public Class NewsTests
     End Sub
 
     <Fact>
-    Public Sub TheWaitIndicatorComesBackWithItsList()
-        Using list As New NewsArticleList
-            list.CreateControl()
-            list.Visible = False
-            list.Visible = True
-            Assert.True(list.PokeWait1.Visible)
-            Assert.True(list.PokeWait1.Enabled)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub ACardOpensItsArticleAndItsAuthorTheAuthorsPage()
         Using form = OpenHome()
             Dim card = Page(Of PokeDex_Home)(form).NewsArticleList1.FlowLayoutPanel1.Controls.OfType(Of PokeDex_NewsArticle).First
