@@ -140,6 +140,7 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
         _stop = True
         ' Cancelling stops the previous worker's request and keeps it from updating this page.
         cancel.Cancel()
+        _shownPage = _pageIndex
         If work IsNot Nothing Then work.Abort()
 
         ItemQueue = New Concurrent.ConcurrentQueue(Of Integer)
@@ -198,6 +199,10 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
 
     Private ItemQueue As New Concurrent.ConcurrentQueue(Of Integer)
     Private _stop As Boolean = False
+    ''' <summary>
+    ''' The page that LoadPage laid out. Page changes at once, before its list has loaded.
+    ''' </summary>
+    Private _shownPage As Integer
 
     Dim _ItemCount As Integer
     Dim _Items As New Concurrent.ConcurrentDictionary(Of Integer, NamedApiResource(Of T2))
@@ -222,12 +227,12 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
                     pe = Await _client.GetResourceByUrlAsync(Of T2)(_Items(i).Url, token)
                     If _onGetSprite IsNot Nothing Then
                         Dim bm = Await _onGetSprite(pe)
-                        ' The queued index covers the whole list, so the page start is subtracted. On
-                        ' page 1 with 48 per page, index 50 maps to button 2. Buttons are changed on
-                        ' the UI thread, and only while their page is still shown.
-                        ui.Send(Sub(state) If Not token.IsCancellationRequested Then UpdateIndex(i - (_ItemsPerPage * _pageIndex), pe, bm), Nothing)
+                        ' The queued index covers the whole list, so the start of the page shown is
+                        ' subtracted. On page 1 with 48 per page, index 50 maps to button 2. Buttons
+                        ' are changed on the UI thread, and only while their page is still shown.
+                        ui.Send(Sub(state) If Not token.IsCancellationRequested Then UpdateIndex(i - (_ItemsPerPage * _shownPage), pe, bm), Nothing)
                     Else
-                        ui.Send(Sub(state) If Not token.IsCancellationRequested Then UpdateIndex(i - (_ItemsPerPage * _pageIndex), pe, Nothing), Nothing)
+                        ui.Send(Sub(state) If Not token.IsCancellationRequested Then UpdateIndex(i - (_ItemsPerPage * _shownPage), pe, Nothing), Nothing)
                     End If
                 Else
                     ' An empty queue ends the worker. LoadPage starts a new one whenever the page
@@ -237,7 +242,7 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
                 If _stop OrElse token.IsCancellationRequested Then Exit Do
             Loop
         Catch ex As Exception When Not (token.IsCancellationRequested OrElse IsDisposed)
-            MsgBox(ex.Message)
+            ui.Post(Sub(state) MsgBox(ex.Message), Nothing)
         Catch
             ' The page changed or was closed under the worker.
         End Try

@@ -273,7 +273,7 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
 
             Loop
         Catch ex As Exception When Not (token.IsCancellationRequested OrElse IsDisposed)
-            MsgBox(ex.Message)
+            ui.Post(Sub(state) MsgBox(ex.Message), Nothing)
         Catch
             ' The page changed or was closed under the worker.
         End Try

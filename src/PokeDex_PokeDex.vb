@@ -413,7 +413,7 @@ Partial Public Class PokeDex_PokeDex
                 If _stop OrElse token.IsCancellationRequested Then Exit Do
             Loop
         Catch ex As Exception When Not (token.IsCancellationRequested OrElse IsDisposed)
-            MsgBox(ex.Message)
+            ui.Post(Sub(state) MsgBox(ex.Message), Nothing)
         Catch
             ' The page changed or was closed under the worker.
         End Try

@@ -40,7 +40,7 @@ Public Class ListPagesTests
     End Sub
 
     <Fact>
-    Public Sub ALocationListLoadedAgainWithTheSameListKeepsIt()
+    Public Sub ALocationListLoadedAgainKeepsItsListAndShowsAFailedRequest()
         Dim client As New PokeApiClient
         Dim list = client.GetResource(Of Region)(1).Locations.Select(Function(a) New BasicNamedApiResource With {.Name = a.Name, .Url = a.Url}).ToList
         Using locations As New PokeDex_ListBase(Of Location)(client, "Kanto Region Locations")
@@ -48,6 +48,9 @@ Public Class ListPagesTests
             locations.LoadList(list)
             Assert.Equal(4, list.Count)
             Assert.Equal(4, LoadedTiles(locations).Count)
+
+            Dim gone As New BasicNamedApiResource With {.Name = "gone", .Url = Unreachable & "api/v2/location/1/"}
+            AwaitMessageBox(Sub() locations.LoadList(New List(Of BasicNamedApiResource) From {gone}))
         End Using
     End Sub
 

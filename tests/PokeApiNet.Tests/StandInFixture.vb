@@ -12,6 +12,9 @@ Public Class StandInFixture
     Public Sub New()
         ' An exception in the program's handlers fails the test instead of opening a dialog.
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+        ' A control touched from a thread other than its own throws, as it does on Windows under
+        ' a debugger.
+        Control.CheckForIllegalCrossThreadCalls = True
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim port = CType(probe.LocalEndpoint, IPEndPoint).Port
