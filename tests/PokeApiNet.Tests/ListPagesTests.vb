@@ -79,6 +79,8 @@ Public Class ListPagesTests
             Dim item = Page(Of PokeDex_ItemInfo)(form)
             WaitFor(Function() item.lblName.Text = "Thunder Stone")
             Assert.Equal({"Evolution", "3,000", "30", ""}, {item.txtCategory.Text, item.txtCost.Text, item.txtFlingPower.Text, item.txtFlingEffect.Text})
+            ' The cost stands beside its own label.
+            Assert.InRange(item.txtCost.Top + item.txtCost.Height \ 2, item.lblCost.Top, item.lblCost.Bottom)
             Assert.Equal("Used on a party Pokemon: evolves Pikachu, Eevee or Eelektross.", item.txtEffect.Text)
             Assert.Equal({"Generation I", "Generation Ii"}, item.lstGames.Items.Cast(Of NamedApiResource(Of Generation)).Select(Function(g) g.NameFormatted))
             Assert.Equal({"Countable", "Usable Overworld", "Holdable", "Underground"}, item.Controls.OfType(Of RoundedButton).Select(Function(b) b.Text))

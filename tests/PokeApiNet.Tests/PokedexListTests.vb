@@ -37,10 +37,11 @@ Public Class PokedexListTests
         Using form = OpenHome()
             Click(Page(Of PokeDex_Home)(form).btnPokedex)
             Dim dex = Page(Of PokeDex_PokeDex)(form)
-            LoadedTiles(dex)
-            ' The type filter menu's item for Electric.
+            ' The type filter menu's item for Electric, while the whole list is still loading.
             CallPrivate(dex, "filterType", New ToolStripMenuItem("Electric"), EventArgs.Empty)
             WaitFor(Function() TileNames(dex).SequenceEqual({"Pikachu", "Raichu", "Pichu"}))
+            Settle()
+            Assert.Equal({"pikachu", "raichu", "pichu"}, LoadedTiles(dex).Select(Function(t) DirectCast(t.Tag, Pokemon).Name))
 
             ' Generation from the menu opens the picker; its second tile filters by generation too.
             CallPrivate(dex, "ListGenerations", Nothing, EventArgs.Empty)
