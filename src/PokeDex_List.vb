@@ -68,7 +68,7 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
         If _client Is Nothing Then Return
         ' The page's first index is taken before the awaits, so a page change meanwhile does not
         ' file these entries under the new page. The list's own requests take no token: LoadPage
-        ' cancels the one of the worker it replaces, which must not drop a later page's load.
+        ' cancels the worker's, which must not drop a later page's load.
         Dim first = _pageIndex * _ItemsPerPage
         ' The total count is fetched only while it is still zero, so every later page change
         ' reuses it.

@@ -173,7 +173,7 @@ Public Class PokeDex_NewsArticle
                     ' thumbnail and zero padding, it is 280 - 110 = 170.
                     Me._TitleRect = New Rectangle(Me.Padding.Left,
                                                   Me.Padding.Top,
-                                                  Me.Width - (Me.ThumbNailRect.Width + Me.Padding.Right),
+                                                  Me.Width - (Me.ThumbNailRect.Width + Me.Padding.Horizontal),
                                                   36)
             End Select
             Return Me._TitleRect
@@ -192,7 +192,7 @@ Public Class PokeDex_NewsArticle
                     Me._ContentRect = New Rectangle(
                         Me.Padding.Left,
                         Me.Padding.Top + 36,
-                        Me.Width - (Me.ThumbNailRect.Width + Me.Padding.Right),
+                        Me.Width - (Me.ThumbNailRect.Width + Me.Padding.Horizontal),
                         Me.Height - Me.Padding.Vertical - Me.StatBar1.Height - 32
                     )
             End Select
