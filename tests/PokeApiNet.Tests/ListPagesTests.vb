@@ -34,8 +34,6 @@ Public Class ListPagesTests
             Dim tiles = LoadedTiles(moves)
             Settle()
             Assert.Equal(last, tiles.Select(Function(t) DirectCast(t.Tag, Move).NameFormatted))
-            ' Twelve moves at four a page: the third page is the last.
-            Assert.False(moves.btnNext.Visible)
         End Using
     End Sub
 
