@@ -505,8 +505,15 @@ Partial Public Class PokeDex_PokeDex
     }
   }
 }"
-        Dim p As GraphQL.GraphQLResult = Await GraphQL.PostAsync(New GraphQL.GraphQLObject With {
-            .query = searchQuery}, True)
+        ' A query that fails shows its error, and the list stays as it was.
+        Dim p As GraphQL.GraphQLResult
+        Try
+            p = Await GraphQL.PostAsync(New GraphQL.GraphQLObject With {
+                .query = searchQuery}, True)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Return
+        End Try
         Dim s = New SearchResults(p)
         LoadList(_client, s)
     End Sub

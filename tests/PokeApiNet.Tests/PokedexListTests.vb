@@ -59,18 +59,26 @@ Public Class PokedexListTests
     End Sub
 
     <Fact>
-    Public Sub AFailedListQueryShowsItsErrorOnTheHomePage()
+    Public Sub AFailedListQueryShowsItsErrorAndLeavesThePageAsItWas()
         Using form = OpenHome()
             Dim home = Page(Of PokeDex_Home)(form)
             Dim settings = Global.PokeApiNet.My.MySettings.Default
             Dim address = settings.GraphQLUrl
-            settings.Item("GraphQLUrl") = Unreachable & "graphql/v1beta"
             Try
+                settings.Item("GraphQLUrl") = Unreachable & "graphql/v1beta"
                 AwaitMessageBox(Sub() Click(home.btnPokedex))
+                Assert.Same(home, Page(Of PokeDex_Home)(form))
+
+                settings.Item("GraphQLUrl") = address
+                Click(home.btnPokedex)
+                Dim dex = Page(Of PokeDex_PokeDex)(form)
+                Dim count = LoadedTiles(dex).Count
+                settings.Item("GraphQLUrl") = Unreachable & "graphql/v1beta"
+                AwaitMessageBox(Sub() CallPrivate(dex, "filterType", New ToolStripMenuItem("Electric"), EventArgs.Empty))
+                Assert.Equal(count, TileNames(dex).Length)
             Finally
                 settings.Item("GraphQLUrl") = address
             End Try
-            Assert.Same(home, Page(Of PokeDex_Home)(form))
         End Using
     End Sub
 
