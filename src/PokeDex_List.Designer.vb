@@ -1,4 +1,4 @@
-Partial Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
+Partial Class PokeDex_List(Of T As PokeApiNet.NamedApiResource)
     Inherits PokeDex_PokePage
     Friend WithEvents LabelEx1 As LabelEx
     Friend WithEvents lblHome As Label

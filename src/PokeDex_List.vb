@@ -1,4 +1,4 @@
-Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
+Public Class PokeDex_List(Of T As PokeApiNet.NamedApiResource)
     Inherits PokeDex_PokePage
 
     Public Sub New(client As PokeApiClient, strTitle As String)
@@ -73,10 +73,10 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
         ' The total count is fetched only while it is still zero, so every later page change
         ' reuses it.
         If _ItemCount = 0 Then
-            Dim ListAll = Await _client.GetNamedResourcePageAsync(Of T2)(Me.sNameFilter, Nothing)
+            Dim ListAll = Await _client.GetNamedResourcePageAsync(Of T)(Me.sNameFilter, Nothing)
             _ItemCount = ListAll.Count  'Have to get the total count of items
         End If
-        Dim response = Await _client.GetNamedResourcePageAsync(Of T2)(Me.sNameFilter, _ItemsPerPage, first, Nothing)
+        Dim response = Await _client.GetNamedResourcePageAsync(Of T)(Me.sNameFilter, _ItemsPerPage, first, Nothing)
 
         For y = 0 To response.Results.Count - 1
             ' Entries are keyed by their index across the whole list, so loading a page again does
@@ -91,13 +91,13 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
 
     Private _client As PokeApiClient
 
-    Private ReadOnly Property UsuableWidth As Integer
+    Private ReadOnly Property UsableWidth As Integer
         Get
             Return pnlScroll.Width - 20 - Padding.Right
         End Get
     End Property
 
-    Private Function LoadItem(index As Integer, pe As NamedApiResource(Of T2)) As Rectangle
+    Private Function LoadItem(index As Integer, pe As NamedApiResource(Of T)) As Rectangle
         Dim column = index Mod ColumnCount
         Dim fIndex = _ItemsPerPage * _pageIndex
         Dim itemPadding = New Padding(5, 5, 5, 5)
@@ -106,14 +106,14 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
           .Cursor = Cursors.Hand,
           .Text = pe.NameFormatted,
           .MaxImageSize = New Size(60, 60),
-          .Size = New Size(UsuableWidth() / ColumnCount - 5, 100),
+          .Size = New Size(UsableWidth() / ColumnCount - 5, 100),
           .ForeColor = Color.White,
           .TextAlign = ContentAlignment.TopLeft,
           .Padding = itemPadding,
           .Margin = New Padding(2, 2, 2, 2),
           .Font = New Font(Font, FontStyle.Bold),
           .GenusFont = New Font(Font.FontFamily, Font.SizeInPoints * 0.8),
-          .Location = New Point(itemPadding.Left + column * (UsuableWidth() / ColumnCount + 2), itemPadding.Top + ((lblHome.Bottom + 20) + 104 * Int((index - fIndex) \ ColumnCount)))
+          .Location = New Point(itemPadding.Left + column * (UsableWidth() / ColumnCount + 2), itemPadding.Top + ((lblHome.Bottom + 20) + 104 * Int((index - fIndex) \ ColumnCount)))
         }
         pnlScroll.Controls.Add(ctl)
         ' Each button's absolute index is queued here, before the worker starts in LoadPage,
@@ -125,8 +125,8 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
 
     Class PokemonArgs
         Inherits EventArgs
-        Public Property Item As T2
-        Public Sub New(p As T2)
+        Public Property Item As T
+        Public Sub New(p As T)
             Item = p
         End Sub
     End Class
@@ -168,9 +168,9 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
                 rectLast = LoadItem(index, _Items(index))
             Next
             btnPrev.Location = New Point(5, rectLast.Bottom + 5)
-            btnPrev.Size = New Size((UsuableWidth() / 2) - 5, 50)
-            btnNext.Location = New Point((UsuableWidth() / 2) + 5, rectLast.Bottom + 5)
-            btnNext.Size = New Size((UsuableWidth() / 2) - 5, 50)
+            btnPrev.Size = New Size((UsableWidth() / 2) - 5, 50)
+            btnNext.Location = New Point((UsableWidth() / 2) + 5, rectLast.Bottom + 5)
+            btnNext.Size = New Size((UsableWidth() / 2) - 5, 50)
             btnPrev.Visible = _pageIndex > 0
             btnNext.Visible = _pageIndex < MaxPages
             pnlScroll.ResumeLayout(True)
@@ -180,7 +180,7 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
         End If
 
     End Sub
-    Private Sub UpdateIndex(i As Integer, item As T2, itemImage As Bitmap)
+    Private Sub UpdateIndex(i As Integer, item As T, itemImage As Bitmap)
         ' i is the position on the page. This relies on the page's buttons being the only
         ' PokemonButtons and keeping the order they were added in.
         Dim pb = pnlScroll.Controls.OfType(Of PokemonButton).ElementAt(i)
@@ -205,10 +205,10 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
     Private _shownPage As Integer
 
     Dim _ItemCount As Integer
-    Dim _Items As New Concurrent.ConcurrentDictionary(Of Integer, NamedApiResource(Of T2))
+    Dim _Items As New Concurrent.ConcurrentDictionary(Of Integer, NamedApiResource(Of T))
 
 
-    Public Delegate Function GetSprite(i As T2) As Task(Of Bitmap)
+    Public Delegate Function GetSprite(i As T) As Task(Of Bitmap)
     ''' <summary>
     ''' Delegate GetSprite(p as PokeApiNet.Pokemon) as Task(of Bitmap) to allow downloading the sprites on a thread.
     ''' </summary>
@@ -221,10 +221,10 @@ Public Class PokeDex_List(Of T2 As PokeApiNet.NamedApiResource)
         Dim token = cancel.Token, queue = ItemQueue
         Try
             Do While True
-                Dim pe As T2
+                Dim pe As T
                 Dim i As Integer = -1
                 If queue.TryDequeue(i) Then
-                    pe = Await _client.GetResourceByUrlAsync(Of T2)(_Items(i).Url, token)
+                    pe = Await _client.GetResourceByUrlAsync(Of T)(_Items(i).Url, token)
                     If _onGetSprite IsNot Nothing Then
                         Dim bm = Await _onGetSprite(pe)
                         ' The queued index covers the whole list, so the start of the page shown is

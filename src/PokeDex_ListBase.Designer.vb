@@ -1,4 +1,4 @@
-Partial Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
+Partial Class PokeDex_ListBase(Of T As PokeApiNet.ResourceBase)
     Inherits PokeDex_PokePage
 
     Friend WithEvents LabelEx1 As LabelEx

@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports System.Collections.Concurrent
 
-Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
+Public Class PokeDex_ListBase(Of T As PokeApiNet.ResourceBase)
     Inherits PokeDex_PokePage
 
     Public Event SelectedItemChanged As EventHandler(Of PokemonReturnArgs)
@@ -39,7 +39,7 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
         End Set
     End Property
 
-    Private ReadOnly Property UsuableWidth As Integer
+    Private ReadOnly Property UsableWidth As Integer
         Get
             Return pnlScroll.Width - 20 - Padding.Right
         End Get
@@ -95,9 +95,9 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
             ' pb holds the bounds of the last button on the page. On an empty page it stays empty
             ' and both buttons sit at y = 5.
             btnPrev.Location = New Point(5, pb.Bottom + 5)
-            btnPrev.Size = New Size(UsuableWidth / 2 - 5, 50)
-            btnNext.Location = New Point(UsuableWidth / 2 + 5, pb.Bottom + 5)
-            btnNext.Size = New Size(UsuableWidth / 2 - 5, 50)
+            btnPrev.Size = New Size(UsableWidth / 2 - 5, 50)
+            btnNext.Location = New Point(UsableWidth / 2 + 5, pb.Bottom + 5)
+            btnNext.Size = New Size(UsableWidth / 2 - 5, 50)
 
             btnPrev.Visible = (_pageIndex > 0)
             btnNext.Visible = (_pageIndex < MaxPages)
@@ -126,7 +126,7 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
                     .Cursor = Cursors.Hand,
                     .Text = pe.NameFormatted,
                     .MaxImageSize = New Size(60, 60),
-                    .Size = New Size(CInt((UsuableWidth) / CInt(ColumnCount) - 5), 100),
+                    .Size = New Size(CInt((UsableWidth) / CInt(ColumnCount) - 5), 100),
                     .ForeColor = Color.White,
                     .TextAlign = ContentAlignment.TopLeft,
                     .Padding = padding,
@@ -134,7 +134,7 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
                     .Font = New Font(Font, FontStyle.Bold),
                     .Name = index,
                     .GenusFont = New Font(Font.FontFamily, CSng(Font.SizeInPoints * 0.8)),
-                    .Location = New Point(padding.Left + (c * ((UsuableWidth) / CInt(ColumnCount) + 2)), padding.Top + (lblHome.Bottom + 20) + 104 * Math.Truncate(CDec((index - offset) \ ColumnCount)))
+                    .Location = New Point(padding.Left + (c * ((UsableWidth) / CInt(ColumnCount) + 2)), padding.Top + (lblHome.Bottom + 20) + 104 * Math.Truncate(CDec((index - offset) \ ColumnCount)))
                 }
 
 
@@ -162,14 +162,14 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
         End Get
     End Property
     Public Class PokemonReturnArgs
-        Public Property Resource As T3
+        Public Property Resource As T
         Public Property Base As PokeApiNet.BasicNamedApiResource
-        Sub New(p As T3, b As PokeApiNet.BasicNamedApiResource)
+        Sub New(p As T, b As PokeApiNet.BasicNamedApiResource)
             Resource = p
             Base = b
         End Sub
     End Class
-    Private Sub UpdateIndex(i As Integer, item As T3, itemImage As Bitmap)
+    Private Sub UpdateIndex(i As Integer, item As T, itemImage As Bitmap)
         Try
             If i < 0 Then Exit Sub
             ' i is relative to the current page. A negative value means the item was queued for an
@@ -189,7 +189,7 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
         End If
     End Sub
 
-    Public Delegate Function GetSprite(i As T3) As Task(Of Bitmap)
+    Public Delegate Function GetSprite(i As T) As Task(Of Bitmap)
     Public Property OnGetSprite As GetSprite
     Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click
         Page += 1
@@ -250,7 +250,7 @@ Public Class PokeDex_ListBase(Of T3 As PokeApiNet.ResourceBase)
 
                 If queue.TryDequeue(cPoke) Then
 
-                    Dim p = Await _client.GetResourceByUrlAsync(Of T3)(_Items(cPoke).Url, token)
+                    Dim p = Await _client.GetResourceByUrlAsync(Of T)(_Items(cPoke).Url, token)
                     ' Buttons are changed on the UI thread, and only while their page is still shown.
                     If _onGetSprite IsNot Nothing Then
 

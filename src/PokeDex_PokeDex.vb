@@ -235,7 +235,7 @@ Partial Public Class PokeDex_PokeDex
             End If
         End Get
     End Property
-    Private ReadOnly Property UsuableWidth() As Integer
+    Private ReadOnly Property UsableWidth() As Integer
         Get
             Return pnlScroll.Width - 20 - Me.Padding.Right
         End Get
@@ -295,11 +295,11 @@ Partial Public Class PokeDex_PokeDex
         Next
         With btnPrev
             .Location = New Point(5, rect.Bottom + 5)
-            .Size = New Size(UsuableWidth / 2 - 5, 50)
+            .Size = New Size(UsableWidth / 2 - 5, 50)
         End With
         With btnNext
-            .Location = New Point(UsuableWidth / 2 + 5, rect.Bottom + 5)
-            .Size = New Size(UsuableWidth / 2 - 5, 50)
+            .Location = New Point(UsableWidth / 2 + 5, rect.Bottom + 5)
+            .Size = New Size(UsableWidth / 2 - 5, 50)
         End With
         ' Prev shows only after the first page, Next only before the last.
         btnPrev.Visible = _pageIndex > 0
@@ -327,7 +327,7 @@ Partial Public Class PokeDex_PokeDex
             .Cursor = Cursors.Hand
             .Text = g.PokemonName
             .PokeIndex = g.EntryID 'entryNumber
-            .Size = New Size(UsuableWidth / 2 - 5, 100)
+            .Size = New Size(UsableWidth / 2 - 5, 100)
             .ForeColor = Color.White
             .TextAlign = ContentAlignment.TopLeft
             .Padding = New Padding(5, 5, 5, 5)
@@ -341,7 +341,7 @@ Partial Public Class PokeDex_PokeDex
         Dim pageOffset As Integer = _ItemsPerPage * _pageIndex
         ' Each row is 104 pixels: a 100 pixel tile plus a 4 pixel gap. On page 1, index 53 gives
         ' (53 - 1 - 50) \ 2 = 1, the second row.
-        p.Location = New Point(p.Padding.Left + If(IsRight, 0, UsuableWidth / 2 + 2),
+        p.Location = New Point(p.Padding.Left + If(IsRight, 0, UsableWidth / 2 + 2),
                                p.Padding.Top + lblHome.Bottom + 20 + 104 * Math.Truncate((index - 1 - pageOffset) \ 2))
         pnlScroll.Controls.Add((p))
 
