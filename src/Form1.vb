@@ -284,11 +284,11 @@ Public Class Form1
     ''' </summary>
     Private Sub Navigation_GoBack(sender As Object, e As FormClosingEventArgs)
         Me.Focus()
-        Dim oldpoke = navHistory.Pop
+        Dim oldPage = navHistory.Pop
         ' The popped page is removed before it is disposed, so OnControlRemoved unwires
         ' NavigateBack from a page that still exists.
-        Me.Controls.Remove(oldpoke)
-        oldpoke.Dispose()
+        Me.Controls.Remove(oldPage)
+        oldPage.Dispose()
         Me.Controls.Add(navHistory.Peek)
     End Sub
 

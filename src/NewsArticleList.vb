@@ -6,16 +6,16 @@ Imports System.Runtime.Serialization
 Imports System.Runtime.Serialization.Formatters.Binary
 
 Public Class NewsArticleList
-  Public cy As Dictionary(Of String, NewsArticle)
+  Public Articles As Dictionary(Of String, NewsArticle)
   Public Sub New()
     InitializeComponent()
   End Sub
   Public Sub SaveAllData()
     ' An empty cache is never written, so an existing file is left as it is.
-    If cy.Count Then
+    If Articles.Count Then
       Dim bf As New BinaryFormatter
       Dim ms As New MemoryStream
-      bf.Serialize(ms, cy)
+      bf.Serialize(ms, Articles)
       If Not Directory.Exists(IO.Path.Combine(My.Application.Info.DirectoryPath, "cache")) Then
         Directory.CreateDirectory(IO.Path.Combine(My.Application.Info.DirectoryPath, "cache"))
       End If
@@ -79,7 +79,7 @@ Public Class NewsArticleList
     ' LoadNews runs off the UI thread, so the controls are built through Invoke.
     Me.Invoke(Sub()
                 FlowLayoutPanel1.SuspendLayout()
-                For Each art In cy
+                For Each art In Articles
                   FlowLayoutPanel1.Controls.Add(New PokeDex_NewsArticle(art.Value) With {.Margin = New Padding(2, 2, 2, 25), .Width = FlowLayoutPanel1.Width - 4, .ForeColor = FlowLayoutPanel1.ForeColor, .BackColor = FlowLayoutPanel1.BackColor})
                 Next
                 FlowLayoutPanel1.ResumeLayout(True)
@@ -110,14 +110,14 @@ Public Class NewsArticleList
   End Sub
   Private Sub LoadNews()
 
-    Dim infooff As Boolean = False
+    Dim inArticleList As Boolean = False
     Const divider_article_list = "<div class=""news-article-list"">"
     Const divider_sarticle_card = "<article class=""news-article-card"">"
     Const divider_earticle_card = "</article>"
     Dim exists = False
     Dim newart As NewsArticle
     Dim tagname = ""
-    cy = LoadData()
+    Articles = LoadData()
     Dim newart_col As New Dictionary(Of String, NewsArticle)
     Try
       Dim wc As New WebClient
@@ -126,9 +126,9 @@ Public Class NewsArticleList
       Using sr = New StreamReader(wc.OpenRead(uri))
         Dim line As String = sr.ReadLine()
         Do
-          If Not infooff Then
+          If Not inArticleList Then
             If line = divider_article_list Then
-              infooff = True
+              inArticleList = True
             End If
           Else
             ' Exists is reset only inside this branch, so once an article already in the cache is
@@ -155,7 +155,7 @@ Public Class NewsArticleList
                     newart.Href = New Uri(uri, newart.url)
                     newart.Id = newart.url.Replace("/threads/", "")
                     ' The Id must be set here, before the cache check and before the card closes.
-                    If cy.ContainsKey(newart.Id) Then
+                    If Articles.ContainsKey(newart.Id) Then
                       exists = True
                     End If
                   End If
@@ -205,7 +205,7 @@ Public Class NewsArticleList
                   tagname = ""
               End Select
               If line = divider_earticle_card Then
-                ' A duplicate Id throws here; the Catch then skips saving, and cy keeps only the
+                ' A duplicate Id throws here; the Catch then skips saving, and Articles keeps only the
                 ' cached articles.
                 newart_col.Add(newart.Id, newart)
                 newart = Nothing
@@ -213,7 +213,7 @@ Public Class NewsArticleList
               End If
             End If
             If line = "<div class=""side-column"">" Then
-              infooff = False
+              inArticleList = False
               Exit Do
             End If
           End If
@@ -222,10 +222,10 @@ Public Class NewsArticleList
       End Using
 
       ' New articles are added before the cached ones.
-      For Each item In cy
+      For Each item In Articles
         newart_col.Add(item.Key, item.Value)
       Next
-      cy = newart_col
+      Articles = newart_col
       Me.SaveAllData()
     Catch ex As Exception
       MsgBox(ex.Message)

@@ -62,28 +62,28 @@ Public Class PokeDex_Generation
             Button.Font = New Font(Me.Font, FontStyle.Bold)
             Button.Cursor = Cursors.Hand
             AddHandler Button.Click, AddressOf Me.GenClick
-            Dim odd As Boolean = If(i Mod 2 = 0, True, False)
+            Dim leftColumn As Boolean = i Mod 2 = 0
             Button.Size = New Size(Me.Width \ 2 - 4, 85)
             ' Left column when i is even; two rows of 85 plus 5 gap per step. With Width 280:
             ' tiles are 136 wide, the right column starts at x 142, and i = 3 sits at y 150.
-            Button.Location = New Point(If(odd, 0, Me.Width \ 2 + 2), 60 + Math.Truncate(i \ 2) * Button.Height + Math.Truncate(i \ 2) * 5)
+            Button.Location = New Point(If(leftColumn, 0, Me.Width \ 2 + 2), 60 + Math.Truncate(i \ 2) * Button.Height + Math.Truncate(i \ 2) * 5)
             Button.Text = Gen.NameFormatted
             Button.TextAlign = ContentAlignment.TopCenter
             Button.Padding = New Padding(5, 5, 5, 5)
             Button.Tag = generations.Results(i)
 
             ' Every generation must list at least three species, or indexing throws.
-            Dim Gen1Leader As PokemonSpecies = Await _client.GetResourceByUrlAsync(Of PokemonSpecies)(Gen.PokemonSpecies(0).Url)
-            Dim Gen2Leader As PokemonSpecies = Await _client.GetResourceByUrlAsync(Of PokemonSpecies)(Gen.PokemonSpecies(1).Url)
-            Dim Gen3Leader As PokemonSpecies = Await _client.GetResourceByUrlAsync(Of PokemonSpecies)(Gen.PokemonSpecies(2).Url)
-            Dim Gen1 As Pokemon = Await _client.GetResourceByUrlAsync(Of Pokemon)(Gen1Leader.Varieties(0).Pokemon.Url)
-            Dim Gen2 As Pokemon = Await _client.GetResourceByUrlAsync(Of Pokemon)(Gen2Leader.Varieties(0).Pokemon.Url)
-            Dim Gen3 As Pokemon = Await _client.GetResourceByUrlAsync(Of Pokemon)(Gen3Leader.Varieties(0).Pokemon.Url)
+            Dim SpeciesA As PokemonSpecies = Await _client.GetResourceByUrlAsync(Of PokemonSpecies)(Gen.PokemonSpecies(0).Url)
+            Dim SpeciesB As PokemonSpecies = Await _client.GetResourceByUrlAsync(Of PokemonSpecies)(Gen.PokemonSpecies(1).Url)
+            Dim SpeciesC As PokemonSpecies = Await _client.GetResourceByUrlAsync(Of PokemonSpecies)(Gen.PokemonSpecies(2).Url)
+            Dim PokemonA As Pokemon = Await _client.GetResourceByUrlAsync(Of Pokemon)(SpeciesA.Varieties(0).Pokemon.Url)
+            Dim PokemonB As Pokemon = Await _client.GetResourceByUrlAsync(Of Pokemon)(SpeciesB.Varieties(0).Pokemon.Url)
+            Dim PokemonC As Pokemon = Await _client.GetResourceByUrlAsync(Of Pokemon)(SpeciesC.Varieties(0).Pokemon.Url)
 
             Dim LeaderA As New ImageBox
             LeaderA.BackgroundImageLayout = ImageLayout.Zoom
             With LeaderA
-                .BackgroundImage = Await _client.GetImageAsync(Gen1.Sprites.Other.OfficialArtwork.FrontDefault)
+                .BackgroundImage = Await _client.GetImageAsync(PokemonA.Sprites.Other.OfficialArtwork.FrontDefault)
                 ' With a 136-wide tile each image is 45 wide, at x 5, 46 and 88.
                 .Size = New Size(Button.Width \ 3, Button.Height)
                 .Location = New Point(5, 15)
@@ -92,7 +92,7 @@ Public Class PokeDex_Generation
             Dim LeaderB As New ImageBox
             LeaderB.BackgroundImageLayout = ImageLayout.Zoom
             With LeaderB
-                .BackgroundImage = Await _client.GetImageAsync(Gen2.Sprites.Other.OfficialArtwork.FrontDefault)
+                .BackgroundImage = Await _client.GetImageAsync(PokemonB.Sprites.Other.OfficialArtwork.FrontDefault)
                 .Size = New Size(Button.Width \ 3, Button.Height)
                 .Location = New Point(1 + Button.Width \ 3, 15)
             End With
@@ -100,7 +100,7 @@ Public Class PokeDex_Generation
             Dim LeaderC As New ImageBox
             LeaderC.BackgroundImageLayout = ImageLayout.Zoom
             With LeaderC
-                .BackgroundImage = Await _client.GetImageAsync(Gen3.Sprites.Other.OfficialArtwork.FrontDefault)
+                .BackgroundImage = Await _client.GetImageAsync(PokemonC.Sprites.Other.OfficialArtwork.FrontDefault)
                 .Size = New Size(Button.Width \ 3, Button.Height)
                 .Location = New Point(-2 + (Button.Width \ 3) * 2, 15)
             End With

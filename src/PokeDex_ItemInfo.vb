@@ -16,30 +16,29 @@ Public Class PokeDex_ItemInfo
 
     Public Async Sub LoadItem(client As PokeApiClient, item As Item)
         _client = client
-        Dim pokemonResource = item
 
-        ImageBox1.BackgroundImage = Await _client.GetImageAsync(pokemonResource.Sprites.Default, Nothing)
+        ImageBox1.BackgroundImage = Await _client.GetImageAsync(item.Sprites.Default, Nothing)
 
-        lblName.Text = pokemonResource.NameFormatted
-        txtCategory.Text = pokemonResource.Category.NameFormatted
-        txtCost.Text = Format(pokemonResource.Cost, "#,###")
+        lblName.Text = item.NameFormatted
+        txtCategory.Text = item.Category.NameFormatted
+        txtCost.Text = Format(item.Cost, "#,###")
         ' Only the first effect entry is shown. With no entries, the box is emptied.
-        txtEffect.Text = If(pokemonResource.EffectEntries.Count <> 0, pokemonResource.EffectEntries.FirstOrDefault.Effect, "")
-        txtFlingEffect.Text = If(pokemonResource.FlingEffect Is Nothing, "", pokemonResource.FlingEffect.NameFormatted)
-        txtFlingPower.Text = pokemonResource.FlingPower
+        txtEffect.Text = If(item.EffectEntries.Count <> 0, item.EffectEntries.FirstOrDefault.Effect, "")
+        txtFlingEffect.Text = If(item.FlingEffect Is Nothing, "", item.FlingEffect.NameFormatted)
+        txtFlingPower.Text = item.FlingPower
         lstGames.DisplayMember = "NameFormatted"
         lstGames.ValueMember = "Url"
-        lstGames.DataSource = pokemonResource.GameIndices.Select(Function(g) g.Generation).ToArray()
+        lstGames.DataSource = item.GameIndices.Select(Function(g) g.Generation).ToArray()
 
         ' Earlier buttons are removed and disposed first, so loading another item doesn't stack
         ' grids. ToArray copies the list so Controls can change during the loop.
-        For Each item1 In Controls.OfType(Of RoundedButton)().ToArray()
-            Controls.Remove(item1)
-            item1.Dispose()
+        For Each oldButton In Controls.OfType(Of RoundedButton)().ToArray()
+            Controls.Remove(oldButton)
+            oldButton.Dispose()
         Next
 
         Dim attribIndex = 0
-        For Each attrib In pokemonResource.Attributes
+        For Each attrib In item.Attributes
             Dim itemNum = attribIndex Mod 4
             Dim btn As RoundedButton
             btn = New RoundedButton()

@@ -148,7 +148,7 @@ Partial Public Class PokeDex_PokeDex
     ''' <summary>
     ''' Orders type entries by their display name for the filter menu.
     ''' </summary>
-    Private Class stupidSort
+    Private Class TypeNameComparer
         Implements IComparer(Of NamedApiResource(Of Type))
 
         Public Function Compare(x As NamedApiResource(Of Type), y As NamedApiResource(Of Type)) As Integer Implements IComparer(Of NamedApiResource(Of Type)).Compare
@@ -319,7 +319,7 @@ Partial Public Class PokeDex_PokeDex
 
         ' Odd 1-based indices take x offset 0 and even ones the second column, so tiles fill rows
         ' two at a time.
-        Dim IsRight = (index Mod 2 <> 0)
+        Dim IsLeft = (index Mod 2 <> 0)
         Dim p As New PokemonButton()
         'modify the pnl properties
         With p
@@ -341,7 +341,7 @@ Partial Public Class PokeDex_PokeDex
         Dim pageOffset As Integer = _ItemsPerPage * _pageIndex
         ' Each row is 104 pixels: a 100 pixel tile plus a 4 pixel gap. On page 1, index 53 gives
         ' (53 - 1 - 50) \ 2 = 1, the second row.
-        p.Location = New Point(p.Padding.Left + If(IsRight, 0, UsableWidth / 2 + 2),
+        p.Location = New Point(p.Padding.Left + If(IsLeft, 0, UsableWidth / 2 + 2),
                                p.Padding.Top + lblHome.Bottom + 20 + 104 * Math.Truncate((index - 1 - pageOffset) \ 2))
         pnlScroll.Controls.Add((p))
 
@@ -430,9 +430,9 @@ Partial Public Class PokeDex_PokeDex
 
     Private Sub lblBack_Click(sender As Object, e As EventArgs) Handles lblBack.Click
         ' The handler of NavigateBack can set Cancel to stay on this page.
-        Dim cancel As New FormClosingEventArgs(CloseReason.UserClosing, False)
-        OnNavigateBack(cancel)
-        If cancel.Cancel Then Exit Sub
+        Dim args As New FormClosingEventArgs(CloseReason.UserClosing, False)
+        OnNavigateBack(args)
+        If args.Cancel Then Exit Sub
 
     End Sub
     Private Async Sub LabelEx1_Click(sender As Object, e As EventArgs) Handles LabelEx1.Click
@@ -448,7 +448,7 @@ Partial Public Class PokeDex_PokeDex
         ' The type list is fetched every time the menu opens, before the menu is shown.
         Dim cl = Await (_client.GetNamedResourcePageAsync(Of PokeApiNet.Type))
         Dim i As List(Of NamedApiResource(Of Type)) = cl.Results
-        i.Sort(New stupidSort)
+        i.Sort(New TypeNameComparer)
         For Each typ In i
             sub1.Add(New ToolStripMenuItem(typ.NameFormatted, Nothing, AddressOf filterType) With {
                 .Checked = TypeFilter.Contains(typ.NameFormatted.ToLower)})

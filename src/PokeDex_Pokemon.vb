@@ -207,10 +207,10 @@ Partial Public Class PokeDex_Pokemon
     ''' As an Async Sub, this returns to the caller at the first Await, and the caller cannot
     ''' observe exceptions thrown after that point.
     ''' </summary>
-    Async Sub LoadPokemon(client As PokeApiNet.PokeApiClient, request As PokeApiNet.Pokemon)
+    Async Sub LoadPokemon(client As PokeApiNet.PokeApiClient, pokemon As PokeApiNet.Pokemon)
         Me.PokeWait1.Enabled = True
         Me.ClearPokemon(Me)
-        Me._loadedPokemon = request
+        Me._loadedPokemon = pokemon
         ' _client is assigned before lstAbilities.DataSource is set below. Binding selects the
         ' first ability, and that handler fetches through _client.
         Me._client = client
@@ -218,8 +218,7 @@ Partial Public Class PokeDex_Pokemon
         Dim cancellationTokenSource As New Threading.CancellationTokenSource()
         movesFill = cancellationTokenSource
 
-        If request IsNot Nothing Then
-            Dim pokemon = request
+        If pokemon IsNot Nothing Then
             Me.RoundedButton1.PokeIndex = pokemon.Id
             DirectCast(Me.RoundedButton1, RoundedButton).Text = StrConv(pokemon.Name, VbStrConv.ProperCase)
 
@@ -479,7 +478,7 @@ Partial Public Class PokeDex_Pokemon
             For Each pokeType In pokemon.Types.OrderBy(Function(n) n.Slot)
                 ' Types run in slot order, so the first fills btnType1_1 and the second
                 ' btnType2_1. Only those two buttons exist.
-                Dim thisControl = Me.Controls("btnType" & (request.Types.Count - iPokeTypeCount + 1) & "_1")
+                Dim thisControl = Me.Controls("btnType" & (pokemon.Types.Count - iPokeTypeCount + 1) & "_1")
                 With DirectCast(thisControl, RoundedButton)
                     .Text = pokeType.Type.NameFormatted
                     .Visible = True

@@ -92,13 +92,13 @@ Public Class PokemonButton
         End Set
     End Property
 
-    Dim _legendaryPoint As New Point(16, 30)
+    Dim _subTextPoint As New Point(16, 30)
     Public Property SubTextPoint As Point
         Get
-            Return _legendaryPoint
+            Return _subTextPoint
         End Get
         Set(value As Point)
-            _legendaryPoint = value
+            _subTextPoint = value
             Me.Invalidate()
         End Set
     End Property
@@ -203,7 +203,7 @@ Public Class PokemonButton
             End If
             If p IsNot Nothing Then
                 Using fg As New SolidBrush(Color.Gold)
-                    e.Graphics.DrawString(Join(p, vbNewLine), boldItalic, fg, _legendaryPoint, sf)
+                    e.Graphics.DrawString(Join(p, vbNewLine), boldItalic, fg, _subTextPoint, sf)
                 End Using
             End If
         End Using

@@ -13,11 +13,11 @@ Public Class frmPokedex
 
         Dim cts As New System.Threading.CancellationTokenSource
 
-        Dim regions As NamedApiResourceList(Of Pokedex) = pokeClient.GetNamedResourcePage(Of Pokedex)(cts.Token)
+        Dim pokedexes As NamedApiResourceList(Of Pokedex) = pokeClient.GetNamedResourcePage(Of Pokedex)(cts.Token)
 
         ' Only the one page fetched here is listed. Binding selects the first entry, which raises
         ' SelectedIndexChanged and loads that index.
-        cboPokedexRegions.DataSource = regions.Results
+        cboPokedexRegions.DataSource = pokedexes.Results
     End Sub
 
     Private Sub ClearScreen()

@@ -16,8 +16,8 @@ Public Class NewsTests
         File.Delete(cache)
         Dim first = LoadedNews()
         Dim ids = {"pokedex-data-for-the-new-region-revealed.1203/", "johto-remaster-trailer.1202/", "trading-card-set-announced.1201/"}
-        Assert.Equal(ids, first.cy.Keys)
-        Dim article = first.cy(ids(0))
+        Assert.Equal(ids, first.Articles.Keys)
+        Dim article = first.Articles(ids(0))
         Assert.Equal("Pokédex data for the new region revealed", article.Title)
         Assert.Equal("Dec 14, 2026 6:12 PM ", article.Date)
         Assert.Equal("Ash K.", article.AuthorName)
@@ -25,16 +25,16 @@ Public Class NewsTests
         Assert.Equal(New Uri(Global.PokeApiNet.My.MySettings.Default.NewsUrl & "../members/ash-k.17/"), article.AuthorLink)
         Assert.Equal(New Uri(Global.PokeApiNet.My.MySettings.Default.NewsUrl & "../threads/" & ids(0)), article.Href)
         Assert.Equal(New Size(110, 80), article.Thumbnail.Size)
-        Assert.Equal("Trading card set ""Thunder Storm"" announced", first.cy(ids(2)).Title)
+        Assert.Equal("Trading card set ""Thunder Storm"" announced", first.Articles(ids(2)).Title)
         Assert.True(File.Exists(cache))
 
         ' The cache holds the second article and an older one: the first is new and goes ahead,
         ' and reading stops at the cached second one.
         Dim older As New NewsArticleList.NewsArticle With {.Id = "older-news.1100/", .Title = "Older news", .Thumbnail = New Bitmap(110, 80)}
-        Dim seeded As New NewsArticleList With {.cy = New Dictionary(Of String, NewsArticleList.NewsArticle) From {{ids(1), first.cy(ids(1))}, {older.Id, older}}}
+        Dim seeded As New NewsArticleList With {.Articles = New Dictionary(Of String, NewsArticleList.NewsArticle) From {{ids(1), first.Articles(ids(1))}, {older.Id, older}}}
         seeded.SaveAllData()
         Dim merged = LoadedNews()
-        Assert.Equal({ids(0), ids(1), older.Id}, merged.cy.Keys)
+        Assert.Equal({ids(0), ids(1), older.Id}, merged.Articles.Keys)
         Assert.Equal(3, merged.FlowLayoutPanel1.Controls.OfType(Of PokeDex_NewsArticle).Count)
     End Sub
 
