@@ -10,7 +10,7 @@ Imports System.Drawing.Text
 Public Class RoundedButton
     Inherits Control
 
-    Private _r As Single = 20.0F
+    Private _radius As Single = 20.0F
     Private _ButtonColor As Color = Color.Green
     ''' <summary>
     ''' This one StringFormat is the only storage for TextAlign; its centred default matches the
@@ -34,10 +34,10 @@ Public Class RoundedButton
     DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)>
     Public Property Radius As Single
         Get
-            Return _r
+            Return _radius
         End Get
         Set(value As Single)
-            _r = value
+            _radius = value
             Invalidate()
         End Set
     End Property

@@ -427,11 +427,11 @@ Public Class Form1
         ' the caller, and the pairs gathered so far are lost with it.
         If formUrl IsNot Nothing Then
             Dim ts As New Threading.CancellationTokenSource()
-            Dim formx As PokemonForm = Await Me.pokeClient.GetResourceByUrlAsync(Of PokemonForm)(formUrl, ts.Token)
+            Dim pokemonForm As PokemonForm = Await Me.pokeClient.GetResourceByUrlAsync(Of PokemonForm)(formUrl, ts.Token)
 
             ' A Nothing form adds nothing, and the list keeps only the base and version sprites.
-            If formx IsNot Nothing Then
-                With formx.Sprites
+            If pokemonForm IsNot Nothing Then
+                With pokemonForm.Sprites
 
                     If Not String.IsNullOrEmpty(.FrontDefault) Then l.Add(New KeyValuePair(Of String, String)("Form - FrontDefault", .FrontDefault))
                     If Not String.IsNullOrEmpty(.FrontShiny) Then l.Add(New KeyValuePair(Of String, String)("Form - FrontShiny", .FrontShiny))
@@ -474,8 +474,8 @@ Public Class Form1
         newpage.pnlScroll.PerformLayout()
     End Sub
 
-    Private Async Function GetPokeItemImage(iz As Item) As Task(Of Bitmap)
-        Return Await Me.pokeClient.GetImageAsync(iz.Sprites.Default, Nothing)
+    Private Async Function GetPokeItemImage(item As Item) As Task(Of Bitmap)
+        Return Await Me.pokeClient.GetImageAsync(item.Sprites.Default, Nothing)
     End Function
 
     ''' <summary>

@@ -15,19 +15,19 @@ Public Class GraphQL
         ''' <summary>
         ''' The answer's JSON text, kept where PostAsync was asked to keep it.
         ''' </summary>
-        Public Property OrginalJSON As String
+        Public Property OriginalJSON As String
     End Class
 
     ''' <summary>
     ''' Sends the query as {"query": "..."} and gives back the answer; keepOriginalJson puts its
-    ''' text in OrginalJSON.
+    ''' text in OriginalJSON.
     ''' </summary>
     Public Shared Async Function PostAsync(request As GraphQLObject, keepOriginalJson As Boolean) As Task(Of GraphQLResult)
         Using content As New StringContent(JsonConvert.SerializeObject(request), Text.Encoding.UTF8, "application/json")
             Using response = Await Http.PostAsync(My.Settings.GraphQLUrl, content)
                 response.EnsureSuccessStatusCode()
                 Dim json = Await response.Content.ReadAsStringAsync()
-                Return New GraphQLResult With {.OrginalJSON = If(keepOriginalJson, json, Nothing)}
+                Return New GraphQLResult With {.OriginalJSON = If(keepOriginalJson, json, Nothing)}
             End Using
         End Using
     End Function

@@ -33,7 +33,7 @@ Partial Public Class PokeDex_PokeDex
         Public Sub New(g As GraphQL.GraphQLResult)
             ' Counts the added entries.
             Dim nId As Integer
-            Using sr As StringReader = New StringReader(g.OrginalJSON)
+            Using sr As StringReader = New StringReader(g.OriginalJSON)
 
                 ' Create an instance of JsonTextReader and pass it the
                 ' StringReader.
@@ -439,23 +439,23 @@ Partial Public Class PokeDex_PokeDex
         Dim toolMen As New ToolStripDropDownMenu
         toolMen.Font = Me.Font
 
-        Dim sub1 As New List(Of ToolStripItem)
+        Dim typeItems As New List(Of ToolStripItem)
 
-        sub1.Add(New ToolStripMenuItem("All Types", Nothing, AddressOf FilterNone) With {
+        typeItems.Add(New ToolStripMenuItem("All Types", Nothing, AddressOf FilterNone) With {
             .Checked = TypeFilter.Count = 0})
-        sub1.Add(New ToolStripSeparator)
+        typeItems.Add(New ToolStripSeparator)
 
         ' The type list is fetched every time the menu opens, before the menu is shown.
-        Dim cl = Await (_client.GetNamedResourcePageAsync(Of PokeApiNet.Type))
-        Dim i As List(Of NamedApiResource(Of Type)) = cl.Results
-        i.Sort(New TypeNameComparer)
-        For Each typ In i
-            sub1.Add(New ToolStripMenuItem(typ.NameFormatted, Nothing, AddressOf filterType) With {
+        Dim typeList = Await _client.GetNamedResourcePageAsync(Of PokeApiNet.Type)
+        Dim types As List(Of NamedApiResource(Of Type)) = typeList.Results
+        types.Sort(New TypeNameComparer)
+        For Each typ In types
+            typeItems.Add(New ToolStripMenuItem(typ.NameFormatted, Nothing, AddressOf filterType) With {
                 .Checked = TypeFilter.Contains(typ.NameFormatted.ToLower)})
         Next
 
 
-        toolMen.Items.Add(New ToolStripMenuItem("Filter by Type", Nothing, sub1.ToArray))
+        toolMen.Items.Add(New ToolStripMenuItem("Filter by Type", Nothing, typeItems.ToArray))
         toolMen.Items.Add(New ToolStripMenuItem("Generation", Nothing, AddressOf ListGenerations))
         toolMen.Show(Me, New Point(LabelEx1.Right, LabelEx1.Bottom), ToolStripDropDownDirection.BelowLeft)
     End Sub
@@ -518,29 +518,29 @@ Partial Public Class PokeDex_PokeDex
         LoadList(_client, s)
     End Sub
 
-    Private Sub ListGenerations(ss As Object, ee As EventArgs)
+    Private Sub ListGenerations(sender As Object, e As EventArgs)
 
         ' The generation picker is laid over this page and is removed and disposed on back or once
         ' a generation is chosen.
-        Dim G As New PokeDex_Generation With {.Location = Point.Empty, .Visible = True}
+        Dim picker As New PokeDex_Generation With {.Location = Point.Empty, .Visible = True}
 
-        Controls.Add(G)
-        G.LoadGenerations(_client)
-        AddHandler G.NavigateBack, Sub(s22, e22)
-                                       Me.Controls.Remove(s22)
-                                       s22.dispose()
-                                   End Sub
-        AddHandler G.ResultChanged, Async Sub(s23, e23)
-                                        Dim gen As Generation = Await _client.GetResourceByUrlAsync(Of Generation)(G.Result.Url)
-                                        ' The generation id comes from the Generation resource at
-                                        ' the chosen entry's URL.
-                                        _gen = gen.Id
-                                        FilterList()
-                                        Me.Controls.Remove(s23)
-                                        s23.dispose()
+        Controls.Add(picker)
+        picker.LoadGenerations(_client)
+        AddHandler picker.NavigateBack, Sub(page, args)
+                                            Me.Controls.Remove(page)
+                                            page.dispose()
+                                        End Sub
+        AddHandler picker.ResultChanged, Async Sub(page, args)
+                                             Dim gen As Generation = Await _client.GetResourceByUrlAsync(Of Generation)(picker.Result.Url)
+                                             ' The generation id comes from the Generation resource at
+                                             ' the chosen entry's URL.
+                                             _gen = gen.Id
+                                             FilterList()
+                                             Me.Controls.Remove(page)
+                                             page.dispose()
 
-                                    End Sub
-        G.BringToFront()
+                                         End Sub
+        picker.BringToFront()
     End Sub
 
 End Class

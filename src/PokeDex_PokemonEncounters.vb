@@ -1,28 +1,28 @@
 Partial Public Class PokeDex_PokemonEncounters
     Inherits PokeDex_PokePage
     Private _client As PokeApiClient
-    Private _LA As LocationArea
+    Private _area As LocationArea
 
     Public Sub New()
         Me.InitializeComponent()
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
     End Sub
 
-    Public Sub New(client As PokeApiClient, LA As NamedApiResource(Of LocationArea))
+    Public Sub New(client As PokeApiClient, area As NamedApiResource(Of LocationArea))
         Me.New()
 
         ' Add any initialization after the InitializeComponent() call.
         Me._client = client
-        ' LoadArea reads _LA, so only this constructor readies the page for loading.
-        Me._LA = client.GetResourceByUrl(Of LocationArea)(LA.Url)
-        Me.lblHome.Text = LA.NameFormatted
+        ' LoadArea reads _area, so only this constructor readies the page for loading.
+        Me._area = client.GetResourceByUrl(Of LocationArea)(area.Url)
+        Me.lblHome.Text = area.NameFormatted
     End Sub
 
     Private Sub lblBack_Click(sender As Object, e As EventArgs) Handles lblBack.Click
         ' Back-navigation handlers can set Cancel on these args.
-        Dim FCEA = New FormClosingEventArgs(CloseReason.UserClosing, False)
-        Me.OnNavigateBack(FCEA)
-        If (FCEA.Cancel) Then
+        Dim args = New FormClosingEventArgs(CloseReason.UserClosing, False)
+        Me.OnNavigateBack(args)
+        If args.Cancel Then
             Return
         End If
     End Sub
@@ -120,13 +120,13 @@ Partial Public Class PokeDex_PokemonEncounters
             End Using
         End Sub
 
-        Public Shared Async Function Create(_client As PokeApiClient, pe As PokemonEncounter, width As Integer) As Task(Of EncounterControl)
+        Public Shared Async Function Create(client As PokeApiClient, pe As PokemonEncounter, width As Integer) As Task(Of EncounterControl)
             ' Each awaited fetch reads the Pokemon assigned just before it, so Pokemon must stay
             ' ahead of Species and PokemonImage in this initializer.
             Dim ec = New EncounterControl With {.Encounter = pe,
-                .Pokemon = Await _client.GetResourceByUrlAsync(Of Pokemon)(pe.Pokemon.Url),
-                .Species = Await _client.GetResourceByUrlAsync(Of PokemonSpecies)(.Pokemon.Species.Url),
-                .PokemonImage = Await _client.GetImageAsync(.Pokemon.Sprites.Other.OfficialArtwork.FrontDefault),
+                .Pokemon = Await client.GetResourceByUrlAsync(Of Pokemon)(pe.Pokemon.Url),
+                .Species = Await client.GetResourceByUrlAsync(Of PokemonSpecies)(.Pokemon.Species.Url),
+                .PokemonImage = Await client.GetImageAsync(.Pokemon.Sprites.Other.OfficialArtwork.FrontDefault),
                 .Details = pe.UniqueVersionDetails()}
 
             Dim rect As New Rectangle(ec.Padding.Left, ec.Padding.Top, width - ec.Padding.Horizontal, 32)
@@ -154,7 +154,7 @@ Partial Public Class PokeDex_PokemonEncounters
         Dim rect As Rectangle = New Rectangle(Me.Padding.Left + 2, Me.Padding.Top + 110, Me.Width - Me.Padding.Horizontal, 32)
         ' Cards are built one at a time, so they appear in UniqueEncounters order and each card's
         ' fetches finish before the next card starts.
-        For Each pe In _LA.UniqueEncounters()
+        For Each pe In _area.UniqueEncounters()
             Dim ec = Await EncounterControl.Create(Me._client, pe, rect.Width - 18)
             ec.Location = rect.Location
             ' Setting Font here gives the card its SmallFont before it is added and painted.

@@ -188,22 +188,22 @@ Public Class PokemonButton
             sf.LineAlignment = StringAlignment.Near
             ' The status labels are collected in a fixed order: Baby, Legendary, Mythical. They
             ' are drawn one per line, and nothing is drawn when no flag is set.
-            Dim p() As String = Nothing
+            Dim statusLabels() As String = Nothing
             If _isBaby Then
-                If p Is Nothing Then ReDim p(0) Else ReDim Preserve p(UBound(p) + 1)
-                p(UBound(p)) = "Baby"
+                If statusLabels Is Nothing Then ReDim statusLabels(0) Else ReDim Preserve statusLabels(UBound(statusLabels) + 1)
+                statusLabels(UBound(statusLabels)) = "Baby"
             End If
             If _isLegendary Then
-                If p Is Nothing Then ReDim p(0) Else ReDim Preserve p(UBound(p) + 1)
-                p(UBound(p)) = "Legendary"
+                If statusLabels Is Nothing Then ReDim statusLabels(0) Else ReDim Preserve statusLabels(UBound(statusLabels) + 1)
+                statusLabels(UBound(statusLabels)) = "Legendary"
             End If
             If _isMythical Then
-                If p Is Nothing Then ReDim p(0) Else ReDim Preserve p(UBound(p) + 1)
-                p(UBound(p)) = "Mythical"
+                If statusLabels Is Nothing Then ReDim statusLabels(0) Else ReDim Preserve statusLabels(UBound(statusLabels) + 1)
+                statusLabels(UBound(statusLabels)) = "Mythical"
             End If
-            If p IsNot Nothing Then
+            If statusLabels IsNot Nothing Then
                 Using fg As New SolidBrush(Color.Gold)
-                    e.Graphics.DrawString(Join(p, vbNewLine), boldItalic, fg, _subTextPoint, sf)
+                    e.Graphics.DrawString(Join(statusLabels, vbNewLine), boldItalic, fg, _subTextPoint, sf)
                 End Using
             End If
         End Using

@@ -13,7 +13,7 @@ Public Class PokemonMoveItem
     ''' </summary>
     Private _lvl As Integer = -1
 
-    Public Sub New(_client As PokeApiClient)
+    Public Sub New(client As PokeApiClient)
         MyBase.New()
 
 
@@ -21,10 +21,10 @@ Public Class PokemonMoveItem
         ' it, a resize would leave stale badges on screen.
         SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint Or ControlStyles.ResizeRedraw, True)
 
-        Me._client = _client
+        Me._client = client
     End Sub
-    Public Sub New(_client As PokeApiClient, data As Move, lvl As Integer)
-        Me.New(_client)
+    Public Sub New(client As PokeApiClient, data As Move, lvl As Integer)
+        Me.New(client)
         LoadItem(data, lvl)
     End Sub
 

@@ -86,7 +86,7 @@ Public Class PokedexListTests
     Public Sub AnAlternateFormsTileShowsThatForm()
         ' Raichu's entry here stands under Pikachu's species, as a form of it would.
         Dim answer = "{""data"":{""pokemon_v2_pokemon"":[{""id"":26,""order"":26,""name"":""raichu"",""pokemon_species_id"":25,""pokemon_v2_pokemonspecy"":{""generation_id"":1}}]}}"
-        Using dex As New PokeDex_PokeDex(New PokeApiClient, New GraphQL.GraphQLResult With {.OrginalJSON = answer})
+        Using dex As New PokeDex_PokeDex(New PokeApiClient, New GraphQL.GraphQLResult With {.OriginalJSON = answer})
             Dim tile = LoadedTiles(dex).Single
             Assert.Equal("raichu", DirectCast(tile.Tag, Pokemon).Name)
             Assert.Equal(Color.FromArgb(255, 206, 74), tile.ButtonColor)
@@ -98,7 +98,7 @@ Public Class PokedexListTests
         Dim answer = "{""data"":{""pokemon_v2_pokemon"":[" &
             "{""id"":122,""order"":122,""name"":""mr-mime"",""pokemon_species_id"":122,""pokemon_v2_pokemonspecy"":{""generation_id"":1}}," &
             "{""id"":439,""order"":439,""name"":""mime-jr"",""pokemon_v2_pokemonspecy"":{""generation_id"":4}}]}}"
-        Dim results As New PokeDex_PokeDex.SearchResults(New GraphQL.GraphQLResult With {.OrginalJSON = answer})
+        Dim results As New PokeDex_PokeDex.SearchResults(New GraphQL.GraphQLResult With {.OriginalJSON = answer})
         Assert.Equal({"Mr Mime", "Mime Jr"}, results.Items.Select(Function(i) i.PokemonName))
         Assert.Equal({122, 439}, results.Items.Select(Function(i) i.EntryID))
         Assert.Equal({122, 122}, results.Items.Select(Function(i) i.SpeciesID))
