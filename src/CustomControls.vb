@@ -283,25 +283,25 @@ Public Class RoundedButton
                 bounds.Inflate(-4, -4)
             End If
             If bFlatBottom And Not bFlatTop Then
-                path.AddArc(bounds.X + 0, bounds.Y + 0, Radius, Radius, 180.0F, 90.0F)
-                path.AddArc(bounds.Right - Radius, bounds.Y + 0, Radius, Radius, 270.0F, 90.0F)
-                path.AddLine(bounds.Right, bounds.Y + 0, bounds.Right, bounds.Bottom)
-                path.AddLine(bounds.Right, bounds.Bottom, bounds.X + 0, bounds.Bottom)
+                path.AddArc(bounds.X, bounds.Y, Radius, Radius, 180.0F, 90.0F)
+                path.AddArc(bounds.Right - Radius, bounds.Y, Radius, Radius, 270.0F, 90.0F)
+                path.AddLine(bounds.Right, bounds.Y, bounds.Right, bounds.Bottom)
+                path.AddLine(bounds.Right, bounds.Bottom, bounds.X, bounds.Bottom)
             ElseIf Not bFlatBottom And bFlatTop Then
-                path.AddLine(bounds.X + 0, bounds.Y + 0, bounds.Right - 0, bounds.Y + 0)
-                path.AddLine(bounds.Right + 0, bounds.Y + 0, bounds.Right - 0, bounds.Bottom)
+                path.AddLine(bounds.X, bounds.Y, bounds.Right, bounds.Y)
+                path.AddLine(bounds.Right, bounds.Y, bounds.Right, bounds.Bottom)
                 path.AddArc(bounds.Right - Radius, bounds.Bottom - Radius, Radius, Radius, 0.0F, 90.0F)
-                path.AddArc(bounds.X + 0, bounds.Bottom - Radius, Radius, Radius, 90.0F, 90.0F)
+                path.AddArc(bounds.X, bounds.Bottom - Radius, Radius, Radius, 90.0F, 90.0F)
             ElseIf bFlatTop And bFlatBottom Then
-                path.AddLine(bounds.X + 0, bounds.Y + 0, bounds.Right - 0, bounds.Y + 0)
-                path.AddLine(bounds.Right + 0, bounds.Y + 0, bounds.Right - 0, bounds.Bottom)
-                path.AddLine(bounds.Right, bounds.Y + 0, bounds.Right, bounds.Bottom)
-                path.AddLine(bounds.Right, bounds.Bottom, bounds.X + 0, bounds.Bottom)
+                path.AddLine(bounds.X, bounds.Y, bounds.Right, bounds.Y)
+                path.AddLine(bounds.Right, bounds.Y, bounds.Right, bounds.Bottom)
+                path.AddLine(bounds.Right, bounds.Y, bounds.Right, bounds.Bottom)
+                path.AddLine(bounds.Right, bounds.Bottom, bounds.X, bounds.Bottom)
             Else
-                path.AddArc(bounds.X + 0, bounds.Y + 0, Radius, Radius, 180.0F, 90.0F)
-                path.AddArc(bounds.Right - Radius, bounds.Y + 0, Radius, Radius, 270.0F, 90.0F)
+                path.AddArc(bounds.X, bounds.Y, Radius, Radius, 180.0F, 90.0F)
+                path.AddArc(bounds.Right - Radius, bounds.Y, Radius, Radius, 270.0F, 90.0F)
                 path.AddArc(bounds.Right - Radius, bounds.Bottom - Radius, Radius, Radius, 0.0F, 90.0F)
-                path.AddArc(bounds.X + 0, bounds.Bottom - Radius, Radius, Radius, 90.0F, 90.0F)
+                path.AddArc(bounds.X, bounds.Bottom - Radius, Radius, Radius, 90.0F, 90.0F)
             End If
             path.CloseFigure()
             If bShadow Then

@@ -66,7 +66,7 @@ Public Class PokeDex_Generation
             Button.Size = New Size(Me.Width \ 2 - 4, 85)
             ' Left column when i is even; two rows of 85 plus 5 gap per step. With Width 280:
             ' tiles are 136 wide, the right column starts at x 142, and i = 3 sits at y 150.
-            Button.Location = New Point(If(leftColumn, 0, Me.Width \ 2 + 2), 60 + Math.Truncate(i \ 2) * Button.Height + Math.Truncate(i \ 2) * 5)
+            Button.Location = New Point(If(leftColumn, 0, Me.Width \ 2 + 2), 60 + (i \ 2) * Button.Height + (i \ 2) * 5)
             Button.Text = Gen.NameFormatted
             Button.TextAlign = ContentAlignment.TopCenter
             Button.Padding = New Padding(5, 5, 5, 5)

@@ -53,7 +53,7 @@ Public Class PokeDex_ItemInfo
             With btn
                 ' Four buttons per row, each a quarter of the page wide. Example: at width 280,
                 ' attribute 5 goes to x = 70, y = txtCost.Bottom + 20 + 36.
-                .Location = New Drawing.Point((itemNum * (Width / 4)) + 0, txtCost.Bottom + 20 + (.Height + 4) * Math.Truncate(attribIndex \ 4))
+                .Location = New Drawing.Point(itemNum * (Width / 4), txtCost.Bottom + 20 + (.Height + 4) * (attribIndex \ 4))
             End With
             Controls.Add(btn)
             attribIndex = attribIndex + 1

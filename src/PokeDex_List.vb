@@ -113,7 +113,7 @@ Public Class PokeDex_List(Of T As PokeApiNet.NamedApiResource)
           .Margin = New Padding(2, 2, 2, 2),
           .Font = New Font(Font, FontStyle.Bold),
           .GenusFont = New Font(Font.FontFamily, Font.SizeInPoints * 0.8),
-          .Location = New Point(itemPadding.Left + column * (UsableWidth() / ColumnCount + 2), itemPadding.Top + ((lblHome.Bottom + 20) + 104 * Int((index - fIndex) \ ColumnCount)))
+          .Location = New Point(itemPadding.Left + column * (UsableWidth() / ColumnCount + 2), itemPadding.Top + ((lblHome.Bottom + 20) + 104 * ((index - fIndex) \ ColumnCount)))
         }
         pnlScroll.Controls.Add(ctl)
         ' Each button's absolute index is queued here, before the worker starts in LoadPage,

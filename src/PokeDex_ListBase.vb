@@ -126,7 +126,7 @@ Public Class PokeDex_ListBase(Of T As PokeApiNet.ResourceBase)
                     .Cursor = Cursors.Hand,
                     .Text = pe.NameFormatted,
                     .MaxImageSize = New Size(60, 60),
-                    .Size = New Size(CInt((UsableWidth) / CInt(ColumnCount) - 5), 100),
+                    .Size = New Size(UsableWidth / ColumnCount - 5, 100),
                     .ForeColor = Color.White,
                     .TextAlign = ContentAlignment.TopLeft,
                     .Padding = padding,
@@ -134,7 +134,7 @@ Public Class PokeDex_ListBase(Of T As PokeApiNet.ResourceBase)
                     .Font = New Font(Font, FontStyle.Bold),
                     .Name = index,
                     .GenusFont = New Font(Font.FontFamily, CSng(Font.SizeInPoints * 0.8)),
-                    .Location = New Point(padding.Left + (c * ((UsableWidth) / CInt(ColumnCount) + 2)), padding.Top + (lblHome.Bottom + 20) + 104 * Math.Truncate(CDec((index - offset) \ ColumnCount)))
+                    .Location = New Point(padding.Left + c * (UsableWidth / ColumnCount + 2), padding.Top + (lblHome.Bottom + 20) + 104 * ((index - offset) \ ColumnCount))
                 }
 
 

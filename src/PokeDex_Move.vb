@@ -80,7 +80,7 @@ Partial Public Class PokeDex_Move
     End Sub
 
     Private Sub txtPP_TextChanged(sender As Object, e As EventArgs) Handles txtPP.TextChanged
-        statPP.Value = (CDbl(txtPP.Text) / ppMax)
+        statPP.Value = CDbl(txtPP.Text) / ppMax
     End Sub
 
     Private Sub txtPower_TextChanged(sender As Object, e As EventArgs) Handles txtPower.TextChanged

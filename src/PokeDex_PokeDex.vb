@@ -136,7 +136,7 @@ Partial Public Class PokeDex_PokeDex
 
                             Case JsonToken.Date
 
-                            Case JsonToken.[Bytes]
+                            Case JsonToken.Bytes
 
                             Case Else
                         End Select
@@ -342,8 +342,8 @@ Partial Public Class PokeDex_PokeDex
         ' Each row is 104 pixels: a 100 pixel tile plus a 4 pixel gap. On page 1, index 53 gives
         ' (53 - 1 - 50) \ 2 = 1, the second row.
         p.Location = New Point(p.Padding.Left + If(IsLeft, 0, UsableWidth / 2 + 2),
-                               p.Padding.Top + lblHome.Bottom + 20 + 104 * Math.Truncate((index - 1 - pageOffset) \ 2))
-        pnlScroll.Controls.Add((p))
+                               p.Padding.Top + lblHome.Bottom + 20 + 104 * ((index - 1 - pageOffset) \ 2))
+        pnlScroll.Controls.Add(p)
 
         ' Queues the 0-based position within _graph.Items; the worker subtracts the page offset to
         ' find the tile.

@@ -220,7 +220,7 @@ Partial Public Class PokeDex_Pokemon
 
         If pokemon IsNot Nothing Then
             Me.RoundedButton1.PokeIndex = pokemon.Id
-            DirectCast(Me.RoundedButton1, RoundedButton).Text = StrConv(pokemon.Name, VbStrConv.ProperCase)
+            Me.RoundedButton1.Text = StrConv(pokemon.Name, VbStrConv.ProperCase)
 
             ' Base experience is optional and the box stays blank when it is absent.
             If pokemon.BaseExperience.HasValue Then Me.txtBaseExperience.Text = pokemon.BaseExperience.Value

@@ -159,10 +159,8 @@ Public Class PokemonButton
             Using fg As New SolidBrush(ForeColor)
                 ' The row height is GenusFont.Size * 1.5, converted to an integer when the
                 ' Rectangle is built.
-                If PokeIndex > 0 Then e.Graphics.DrawString("#" & Format(PokeIndex, "000"), bold, fg, New Rectangle(ClientRectangle.Width - 128, ( _
-                                         Padding.Top), 128, GenusFont.Size * 1.5), sf)
-                If Not String.IsNullOrEmpty(Genus) Then e.Graphics.DrawString(Genus, GenusFont, fg, New Rectangle(ClientRectangle.Width - 220, ( _
-                                         Padding.Top + 38), 220, GenusFont.Size * 1.5), sf)
+                If PokeIndex > 0 Then e.Graphics.DrawString("#" & Format(PokeIndex, "000"), bold, fg, New Rectangle(ClientRectangle.Width - 128, Padding.Top, 128, GenusFont.Size * 1.5), sf)
+                If Not String.IsNullOrEmpty(Genus) Then e.Graphics.DrawString(Genus, GenusFont, fg, New Rectangle(ClientRectangle.Width - 220, Padding.Top + 38, 220, GenusFont.Size * 1.5), sf)
             End Using
             If Not String.IsNullOrEmpty(_RomanGen) Then
                 Using fg As New SolidBrush(Color.OrangeRed)

@@ -71,7 +71,7 @@ Public Class RadioHeader
                     _sf.Alignment = StringAlignment.Center
                     _sf.LineAlignment = StringAlignment.Far
                 Case ContentAlignment.BottomLeft
-                    _sf.Alignment = StringAlignment.[Near]
+                    _sf.Alignment = StringAlignment.Near
                     _sf.LineAlignment = StringAlignment.Far
                 Case ContentAlignment.BottomRight
                     _sf.Alignment = StringAlignment.Far
@@ -80,20 +80,20 @@ Public Class RadioHeader
                     _sf.Alignment = StringAlignment.Center
                     _sf.LineAlignment = StringAlignment.Center
                 Case ContentAlignment.MiddleLeft
-                    _sf.Alignment = StringAlignment.[Near]
+                    _sf.Alignment = StringAlignment.Near
                     _sf.LineAlignment = StringAlignment.Center
                 Case ContentAlignment.MiddleRight
                     _sf.Alignment = StringAlignment.Far
                     _sf.LineAlignment = StringAlignment.Center
                 Case ContentAlignment.TopCenter
                     _sf.Alignment = StringAlignment.Center
-                    _sf.LineAlignment = StringAlignment.[Near]
+                    _sf.LineAlignment = StringAlignment.Near
                 Case ContentAlignment.TopLeft
-                    _sf.Alignment = StringAlignment.[Near]
-                    _sf.LineAlignment = StringAlignment.[Near]
+                    _sf.Alignment = StringAlignment.Near
+                    _sf.LineAlignment = StringAlignment.Near
                 Case ContentAlignment.TopRight
                     _sf.Alignment = StringAlignment.Far
-                    _sf.LineAlignment = StringAlignment.[Near]
+                    _sf.LineAlignment = StringAlignment.Near
             End Select
             Invalidate()
         End Set
@@ -125,7 +125,7 @@ Public Class RadioHeader
     <Category("Appearance")>
     <Bindable(True)>
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)>
-    Property [Checked] As Boolean
+    Property Checked As Boolean
         Set(value As Boolean)
             ' This header is set first, then siblings are cleared when it is checked. Setting False
             ' leaves the other headers as they are. CheckChanged fires for every sibling, even one
