@@ -198,11 +198,9 @@ Public Class RoundedButton
     ''' 200×100 into 100×100 gives scale 0.5 and offsetY 25, so the result is (0,25,100,50).
     ''' </summary>
     Public Shared Function ScaleRect(srcSize As Size, destRect As Rectangle, maxSize As SizeF) As RectangleF
-        Dim scale As Single = 0
-        Dim scaleX As Single = 0
-        Dim scaleY As Single = 0
-        scaleX = CSng(destRect.Width / srcSize.Width)
-        scaleY = CSng(destRect.Height / srcSize.Height)
+        Dim scale As Single
+        Dim scaleX As Single = CSng(destRect.Width / srcSize.Width)
+        Dim scaleY As Single = CSng(destRect.Height / srcSize.Height)
         Dim offsetX, offsetY As Single
         If scaleY < scaleX Then
             scale = scaleY
@@ -214,7 +212,6 @@ Public Class RoundedButton
         Dim scaledWidth As Single = srcSize.Width * scale
         Dim scaledHeight As Single = srcSize.Height * scale
         Dim finalSize As SizeF
-        finalSize = New SizeF()
         ' The cap is applied after the offset and separately per axis.
         If maxSize = SizeF.Empty Then
             finalSize = New SizeF(scaledWidth, scaledHeight)

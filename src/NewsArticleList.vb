@@ -66,13 +66,12 @@ Public Class NewsArticleList
     End Function
   End Class
   Public Sub LoadNewsAsync()
-    Dim t2 As Task
-    Dim t = Task.Factory.StartNew(Sub()
-                                    LoadNews()
-                                    ' LoadComplete runs even when LoadNews caught an error, and
-                                    ' the outer task completes only after it.
-                                    t2 = Task.Factory.StartNew(AddressOf LoadComplete, TaskCreationOptions.AttachedToParent)
-                                  End Sub)
+    Task.Factory.StartNew(Sub()
+                            LoadNews()
+                            ' LoadComplete runs even when LoadNews caught an error, and
+                            ' the outer task completes only after it.
+                            Task.Factory.StartNew(AddressOf LoadComplete, TaskCreationOptions.AttachedToParent)
+                          End Sub)
   End Sub
   
   Private Sub LoadComplete()

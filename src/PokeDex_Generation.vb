@@ -51,7 +51,7 @@ Public Class PokeDex_Generation
     Public Async Sub LoadGenerations(ByVal client As PokeApiClient)
         _client = client
         Dim generations As NamedApiResourceList(Of Generation) = Await _client.GetNamedResourcePageAsync(Of Generation)()
-        For i As Integer = 0 To generations.Results.Count - 1 Step 1
+        For i As Integer = 0 To generations.Results.Count - 1
             Dim Gen As Generation = Await _client.GetResourceByUrlAsync(Of Generation)(generations.Results(i).Url)
             Dim Button As New RoundedButton()
             Button.Text = Gen.NameFormatted
@@ -67,7 +67,6 @@ Public Class PokeDex_Generation
             ' Left column when i is even; two rows of 85 plus 5 gap per step. With Width 280:
             ' tiles are 136 wide, the right column starts at x 142, and i = 3 sits at y 150.
             Button.Location = New Point(If(leftColumn, 0, Me.Width \ 2 + 2), 60 + (i \ 2) * Button.Height + (i \ 2) * 5)
-            Button.Text = Gen.NameFormatted
             Button.TextAlign = ContentAlignment.TopCenter
             Button.Padding = New Padding(5, 5, 5, 5)
             Button.Tag = generations.Results(i)

@@ -40,8 +40,7 @@ Public Class PokeDex_ItemInfo
         Dim attribIndex = 0
         For Each attrib In item.Attributes
             Dim itemNum = attribIndex Mod 4
-            Dim btn As RoundedButton
-            btn = New RoundedButton()
+            Dim btn As New RoundedButton()
             btn.Text = attrib.NameFormatted
             btn.Tag = attrib
             btn.Size = New Size(64, 32)

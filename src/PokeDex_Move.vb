@@ -93,9 +93,7 @@ Partial Public Class PokeDex_Move
     End Sub
 
     Private Sub lblBack_Click(sender As Object, e As EventArgs) Handles lblBack.Click
-        Dim c As New FormClosingEventArgs(CloseReason.UserClosing, False)
-        OnNavigateBack(c)
-        If c.Cancel Then
-        End If
+        Dim args As New FormClosingEventArgs(CloseReason.UserClosing, False)
+        OnNavigateBack(args)
     End Sub
 End Class

@@ -226,7 +226,6 @@ Public Class PokeDex_NewsArticle
                     ' gaps, measured back from the right edge.
                     Me._aiconRect = New Rectangle(Me.Width - nDim.Width - Me.CommentCountSize(g).Width - 20 - 15 - 15, 68, CInt(Math.Ceiling(iDim.Width)), CInt(Math.Ceiling(iDim.Height)))
                 Case NewsArticleItemStyle.NewApp
-                    Dim nDim As Size = Me.AuthorNameSize(g)
                     Dim iDim As SizeF = g.MeasureString("👤", Me.SmallFont)
                     ' NewApp lays out a chain left to right: the author icon is placed one
                     ' name-width past the thumbnail's left edge, the name starts at the icon's
@@ -331,7 +330,6 @@ Public Class PokeDex_NewsArticle
                     Dim iDim As SizeF = g.MeasureString("💬", Me.SmallFont)
                     Me._cIconRect = New Rectangle(Me.Width - nDim.Width + 5, 68, CInt(Math.Ceiling(iDim.Width)), CInt(Math.Ceiling(iDim.Height)))
                 Case NewsArticleItemStyle.NewApp
-                    Dim nDim As Size = Me.AuthorNameSize(g)
                     Dim iDim As SizeF = g.MeasureString("💬", Me.SmallFont)
                     Dim rct As Rectangle = Me.AuthorNameRect(g)
                     Me._cIconRect = New Rectangle(rct.Right, rct.Top, CInt(Math.Ceiling(iDim.Width)), CInt(Math.Ceiling(iDim.Height)))
@@ -354,7 +352,6 @@ Public Class PokeDex_NewsArticle
                     Dim iDim As SizeF = g.MeasureString(Me._Article.ArticleCommentCount, Me.SmallFont)
                     Me._cNRect = New Rectangle(Me.Width - Adim.Width + 15 + 5, 68, CInt(Math.Ceiling(iDim.Width)), CInt(Math.Ceiling(iDim.Height)))
                 Case NewsArticleItemStyle.NewApp
-                    Dim Adim As Size = Me.AuthorNameSize(g)
                     Dim iDim As SizeF = g.MeasureString(Me._Article.ArticleCommentCount, Me.SmallFont)
                     Dim rct As Rectangle = Me.CommentIconRect(g)
                     Me._cNRect = New Rectangle(rct.Right, rct.Y, CInt(Math.Ceiling(iDim.Width)), CInt(Math.Ceiling(iDim.Height)))

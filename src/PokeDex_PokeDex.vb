@@ -31,8 +31,6 @@ Partial Public Class PokeDex_PokeDex
     Public Class SearchResults
         Public ReadOnly Property Items As New List(Of PokeResultFromGraph)
         Public Sub New(g As GraphQL.GraphQLResult)
-            ' Counts the added entries.
-            Dim nId As Integer
             Using sr As StringReader = New StringReader(g.OriginalJSON)
 
                 ' Create an instance of JsonTextReader and pass it the
@@ -110,7 +108,6 @@ Partial Public Class PokeDex_PokeDex
                                             ' receive the same id.
                                             If reader.TokenType = JsonToken.EndObject Then
                                                 Me.Items.Add(New PokeResultFromGraph(pokeId, name, genId, pokeId, speciesId))
-                                                nId += 1
                                             End If
                                             ' The end of the pokemon array ends this result set.
                                             If reader.TokenType = JsonToken.EndArray Then Exit Do
@@ -251,7 +248,7 @@ Partial Public Class PokeDex_PokeDex
     ''' and cleared only once the new queue is filled.
     ''' </summary>
     Private _stop As Boolean = False
-    Private TypeFilter As New List(Of String) From {}
+    Private TypeFilter As New List(Of String)
     Public Sub LoadList(client As PokeApiClient, results As SearchResults)
         Me._graph = results
         Me._client = client

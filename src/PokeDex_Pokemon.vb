@@ -117,9 +117,6 @@ Partial Public Class PokeDex_Pokemon
     Private Sub lblBack_Click(sender As Object, e As EventArgs) Handles lblBack.Click
         Dim args As New FormClosingEventArgs(CloseReason.UserClosing, False)
         OnNavigateBack(args)
-        If args.Cancel Then
-        Else
-        End If
     End Sub
 
     Private Sub flowEvolutionChain_ControlAdded(sender As Object, e As System.Windows.Forms.ControlEventArgs) Handles flowEvolutionChain.ControlAdded
@@ -237,7 +234,6 @@ Partial Public Class PokeDex_Pokemon
             Me.lstAbilities.DataSource = abilities
 
             'Moves
-            Dim pokemonMoves As New ArrayList()
             Dim moveItems As New Dictionary(Of Integer, PokeApiNet.PokemonMove())
             For Each move As PokemonMove In pokemon.Moves
                 Dim levelLearnedAt As Integer = -1
@@ -300,8 +296,7 @@ Partial Public Class PokeDex_Pokemon
                 Next
             Next
 
-            Dim speciesResource = Await Me._client.GetResourceByUrlAsync(Of PokeApiNet.PokemonSpecies)(pokemon.Species.Url, cancellationTokenSource.Token)
-            Dim pokemonSpecies = speciesResource
+            Dim pokemonSpecies = Await Me._client.GetResourceByUrlAsync(Of PokeApiNet.PokemonSpecies)(pokemon.Species.Url, cancellationTokenSource.Token)
 
             If pokemonSpecies IsNot Nothing Then
                 With pokemonSpecies
@@ -372,10 +367,8 @@ Partial Public Class PokeDex_Pokemon
                     Me.txtHatchCounter.Text = FormatNumber(255 * (.HatchCounter + 1), 0, , , TriState.True)
 
                     'Evolution Chain
-                    Dim _evolutionChainResource = Await Me._client.GetResourceByUrlAsync(Of PokeApiNet.EvolutionChain)(.EvolutionChain.Url, cancellationTokenSource.Token)
-                    Dim _evolutionchain = _evolutionChainResource
-                    If _evolutionchain Is Nothing Then
-                    Else
+                    Dim _evolutionchain = Await Me._client.GetResourceByUrlAsync(Of PokeApiNet.EvolutionChain)(.EvolutionChain.Url, cancellationTokenSource.Token)
+                    If _evolutionchain IsNot Nothing Then
                         Dim evolutionDetailLabel = ""
                         Dim thirdEvolutionDetailLabel = ""
                         Dim _baseSpecies = _client.GetResourceByUrl(Of PokeApiNet.PokemonSpecies)(_evolutionchain.Chain.Species.Url, cancellationTokenSource.Token)
@@ -384,7 +377,7 @@ Partial Public Class PokeDex_Pokemon
                         ' Only three stages are walked: the base, each second stage, and that
                         ' stage's next stages. One PokemonEvolutionItem is added per second-stage
                         ' branch.
-                        Dim evolutionChainLink = _evolutionchain.Chain.EvolvesTo.Select(Function(n) n).ToArray
+                        Dim evolutionChainLink = _evolutionchain.Chain.EvolvesTo.ToArray
                         For Each evolutionChainItem In evolutionChainLink
                             Dim _secondSpecies = _client.GetResourceByUrl(Of PokeApiNet.PokemonSpecies)(evolutionChainItem.Species.Url, cancellationTokenSource.Token)
                             Dim _secondPokemon = _client.GetResource(Of PokeApiNet.Pokemon)(_secondSpecies.Id, cancellationTokenSource.Token)
@@ -395,7 +388,7 @@ Partial Public Class PokeDex_Pokemon
 
                             Dim _thirdPokemon As PokeApiNet.Pokemon = Nothing
                             If evolutionChainItem.EvolvesTo IsNot Nothing AndAlso evolutionChainItem.EvolvesTo.Count Then
-                                Dim _thirdEvolutionChainLink = evolutionChainItem.EvolvesTo.Select(Function(n) n).ToArray
+                                Dim _thirdEvolutionChainLink = evolutionChainItem.EvolvesTo.ToArray
                                 For Each thirdEvolutionChainItem In _thirdEvolutionChainLink
                                     _secondSpecies = _client.GetResourceByUrl(Of PokeApiNet.PokemonSpecies)(thirdEvolutionChainItem.Species.Url, cancellationTokenSource.Token)
                                     If thirdEvolutionChainItem.EvolutionDetails IsNot Nothing AndAlso thirdEvolutionChainItem.EvolutionDetails.Count Then
@@ -486,8 +479,7 @@ Partial Public Class PokeDex_Pokemon
                 End With
                 iPokeTypeCount -= 1
 
-                Dim currentResource = Await Me._client.GetResourceByUrlAsync(Of PokeApiNet.Type)(pokeType.Type.Url, cancellationTokenSource.Token)
-                Dim currentType = currentResource
+                Dim currentType = Await Me._client.GetResourceByUrlAsync(Of PokeApiNet.Type)(pokeType.Type.Url, cancellationTokenSource.Token)
 
                 arrPokeType.Add(currentType)
             Next
@@ -627,7 +619,6 @@ Partial Public Class PokeDex_Pokemon
         Dim cancellationTokenSource As New Threading.CancellationTokenSource()
         movesFill = cancellationTokenSource
 
-        Dim pokemonMoves As New ArrayList()
         Dim moveItems As New Dictionary(Of Integer, PokeApiNet.PokemonMove())
         For Each move As PokemonMove In Me._loadedPokemon.Moves
             Dim levelLearnedAt As Integer = -1

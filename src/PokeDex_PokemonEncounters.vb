@@ -129,7 +129,6 @@ Partial Public Class PokeDex_PokemonEncounters
                 .PokemonImage = Await client.GetImageAsync(.Pokemon.Sprites.Other.OfficialArtwork.FrontDefault),
                 .Details = pe.UniqueVersionDetails()}
 
-            Dim rect As New Rectangle(ec.Padding.Left, ec.Padding.Top, width - ec.Padding.Horizontal, 32)
             Dim y As Integer = ec.Padding.Top + 2
             Dim h As Integer = 20
             For Each vid In ec.Details

@@ -341,8 +341,6 @@ Partial Class PokemonEvolutionItem
         If client Is Nothing OrElse pokemon Is Nothing Then
             Return Nothing
         End If
-        Dim img = Await client.GetImageAsync(pokemon.Sprites.Other.OfficialArtwork.FrontDefault, Nothing)
-
-        Return img
+        Return Await client.GetImageAsync(pokemon.Sprites.Other.OfficialArtwork.FrontDefault, Nothing)
     End Function
 End Class

@@ -55,12 +55,12 @@ Public Class frmPokedex
         End Try
 
         ' Only the latest selection fills the form.
-        If pokedex Is Nothing = False AndAlso Not cts.IsCancellationRequested Then
+        If pokedex IsNot Nothing AndAlso Not cts.IsCancellationRequested Then
             With pokedex
                 txtCount.Text = .PokemonEntries.Count
                 txtId.Text = .Id
                 txtName.Text = .Name
-                If .Region Is Nothing = False Then
+                If .Region IsNot Nothing Then
                     txtRegion.Text = .Region.Name
                 End If
                 chkMainSeries.Checked = .IsMainSeries
