@@ -177,7 +177,7 @@ Partial Class PokemonEvolutionItem
         If PokemonOrdered Is Nothing Then Return
 
 
-        ' A type badge is 38 by 18. The 18 matches the height taken off rectT around each name.
+        ' A type badge is 38 by 18. Its height is taken off rectT around each name.
         Dim typeSize As New Size(38, 18)
         Dim typeMargin As Integer = 15
 
@@ -203,7 +203,7 @@ Partial Class PokemonEvolutionItem
                     ' 40, the name ends at 52 and the badges cover 52 to 70.
                     rectT.Height = imgRect.Bottom + 30
 
-                    rectT.Height -= 18
+                    rectT.Height -= typeSize.Height
 
                     e.Graphics.DrawString(PokemonOrdered(0).NameFormatted(), Font, brush, rectT, sfC)
 
@@ -224,7 +224,7 @@ Partial Class PokemonEvolutionItem
 
                     ' This restores the height taken off above, so the next stage starts from the
                     ' same block.
-                    rectT.Height += 18
+                    rectT.Height += typeSize.Height
 
                     ' imgRect is moved, not fitted again, so every stage uses the size fitted for
                     ' the first artwork.
@@ -233,7 +233,7 @@ Partial Class PokemonEvolutionItem
                     e.Graphics.DrawImage(My.Resources.Pokeball_Overlay_Centered, imgRect)
                     e.Graphics.DrawImage(imagePokemon(1), imgRect)
 
-                    rectT.Height -= 18
+                    rectT.Height -= typeSize.Height
 
                     e.Graphics.DrawString(PokemonOrdered(1).NameFormatted(), Font, brush, rectT, sfC)
 
@@ -247,7 +247,7 @@ Partial Class PokemonEvolutionItem
                         End Select
                     End If
 
-                    rectT.Height += 18
+                    rectT.Height += typeSize.Height
                     ' sfC is shared, so the switch to vertical centring must come after every name
                     ' has been drawn.
                     sfC.LineAlignment = StringAlignment.Center
@@ -265,7 +265,7 @@ Partial Class PokemonEvolutionItem
                     e.Graphics.DrawImage(imagePokemon(0), imgRect)
                     rectT.Height = imgRect.Bottom + 30
 
-                    rectT.Height -= 18
+                    rectT.Height -= typeSize.Height
 
                     e.Graphics.DrawString(PokemonOrdered(0).NameFormatted(), Font, brush, rectT, sfC)
 
@@ -279,14 +279,14 @@ Partial Class PokemonEvolutionItem
                         End Select
                     End If
 
-                    rectT.Height += 18
+                    rectT.Height += typeSize.Height
 
                     rectT.X += Width / 3
                     imgRect.X += Width / 3
                     e.Graphics.DrawImage(My.Resources.Pokeball_Overlay_Centered, imgRect)
                     e.Graphics.DrawImage(imagePokemon(1), imgRect)
 
-                    rectT.Height -= 18
+                    rectT.Height -= typeSize.Height
 
                     e.Graphics.DrawString(PokemonOrdered(1).NameFormatted(), Font, brush, rectT, sfC)
 
@@ -300,14 +300,14 @@ Partial Class PokemonEvolutionItem
                         End Select
                     End If
 
-                    rectT.Height += 18
+                    rectT.Height += typeSize.Height
 
                     rectT.X += Width / 3
                     imgRect.X += Width / 3
                     e.Graphics.DrawImage(My.Resources.Pokeball_Overlay_Centered, imgRect)
                     e.Graphics.DrawImage(imagePokemon(2), imgRect)
 
-                    rectT.Height -= 18
+                    rectT.Height -= typeSize.Height
 
                     e.Graphics.DrawString(PokemonOrdered(2).NameFormatted(), Font, brush, rectT, sfC)
 
@@ -321,7 +321,7 @@ Partial Class PokemonEvolutionItem
                         End Select
                     End If
 
-                    rectT.Height += 18
+                    rectT.Height += typeSize.Height
                     sfC.LineAlignment = StringAlignment.Center
                     ' Each label is centred in a span two columns wide, so it falls on a column
                     ' border. With Width 300, the labels centre at 100 and 200.

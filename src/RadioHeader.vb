@@ -34,7 +34,7 @@ Public Class RadioHeader
 
     ''' <summary>
     ''' This StringFormat is the only store of the alignment; TextAlign reads and writes it
-    ''' directly. Centre/centre reads back as MiddleCenter, which is 32, matching DefaultValue.
+    ''' directly. Centre/centre reads back as MiddleCenter, matching DefaultValue.
     ''' </summary>
     Private _sf As New StringFormat With {.LineAlignment = StringAlignment.Center, .Alignment = StringAlignment.Center, .FormatFlags = StringFormatFlags.NoClip Or StringFormatFlags.FitBlackBox}
 
@@ -46,7 +46,7 @@ Public Class RadioHeader
     <Category("Appearance")>
     <Bindable(True)>
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)>
-    <DefaultValue(32)>
+    <DefaultValue(ContentAlignment.MiddleCenter)>
     Public Property TextAlign() As ContentAlignment
         Get
             ' Any alignment that is not Center or Far counts as Near, meaning top or left.
