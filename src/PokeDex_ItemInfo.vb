@@ -39,7 +39,7 @@ Public Class PokeDex_ItemInfo
 
         Dim attribIndex = 0
         For Each attrib In item.Attributes
-            Dim itemNum = attribIndex Mod 4
+            Dim column = attribIndex Mod 4
             Dim btn As New RoundedButton()
             btn.Text = attrib.NameFormatted
             btn.Tag = attrib
@@ -52,7 +52,7 @@ Public Class PokeDex_ItemInfo
             With btn
                 ' Four buttons per row, each a quarter of the page wide. Example: at width 280,
                 ' attribute 5 goes to x = 70, y = txtCost.Bottom + 20 + 36.
-                .Location = New Drawing.Point(itemNum * (Width / 4), txtCost.Bottom + 20 + (.Height + 4) * (attribIndex \ 4))
+                .Location = New Drawing.Point(column * (Width / 4), txtCost.Bottom + 20 + (.Height + 4) * (attribIndex \ 4))
             End With
             Controls.Add(btn)
             attribIndex = attribIndex + 1

@@ -4,11 +4,7 @@
 Public Class PokeDex_PokePage
 
     Private _canBack As Boolean = True
-    ''' <summary>
-    ''' This field is an untyped Object. IncludeInHistory reads as False until it is set, because
-    ''' CBool(Nothing) is False.
-    ''' </summary>
-    Private _canHistory
+    Private _canHistory As Boolean
 
     Sub New()
         InitializeComponent()
@@ -27,7 +23,7 @@ Public Class PokeDex_PokePage
             _canHistory = value
         End Set
         Get
-            Return CBool(_canHistory)
+            Return _canHistory
         End Get
     End Property
 

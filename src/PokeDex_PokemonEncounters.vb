@@ -95,12 +95,12 @@ Partial Public Class PokeDex_PokemonEncounters
                     ' left-aligned.
                     sf.Alignment = StringAlignment.Near
 
-                    For Each vid In Me.Details
-                        For Each e2 In vid.EncounterDetails
-                            Dim ConditionValues = Join(e2.ConditionValues.Select(Function(a) a.NameFormatted).ToArray, ", ")
-                            Dim AdditionalInfo = vbTab & "Method: " & e2.Method.NameFormatted & vbCrLf &
-                                vbTab & "Level Range: " & e2.MinLevel & " - " & e2.MaxLevel & vbCrLf &
-                                vbTab & "Chance: " & e2.Chance & "%" & vbCrLf &
+                    For Each versionDetail In Me.Details
+                        For Each detail In versionDetail.EncounterDetails
+                            Dim ConditionValues = Join(detail.ConditionValues.Select(Function(a) a.NameFormatted).ToArray, ", ")
+                            Dim AdditionalInfo = vbTab & "Method: " & detail.Method.NameFormatted & vbCrLf &
+                                vbTab & "Level Range: " & detail.MinLevel & " - " & detail.MaxLevel & vbCrLf &
+                                vbTab & "Chance: " & detail.Chance & "%" & vbCrLf &
                                 vbTab & ConditionValues
                             ' Each block gets a 5 px gap, then two rows of h, plus one more row
                             ' when condition text exists.
@@ -131,13 +131,13 @@ Partial Public Class PokeDex_PokemonEncounters
 
             Dim y As Integer = ec.Padding.Top + 2
             Dim h As Integer = 20
-            For Each vid In ec.Details
-                For Each e2 In vid.EncounterDetails
+            For Each versionDetail In ec.Details
+                For Each detail In versionDetail.EncounterDetails
                     ' Each detail reserves 5 + 2 * h = 45 px, and one more row of h when it has
                     ' conditions, as OnPaint draws it. With a zero top padding and two details
                     ' without conditions, y is 2 + 90 = 92, which Math.Max raises to 100.
                     y += (5 + (h * 2))
-                    If e2.ConditionValues.Count <> 0 Then y += h
+                    If detail.ConditionValues.Count <> 0 Then y += h
                 Next
             Next
 
