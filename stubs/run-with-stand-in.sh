@@ -12,7 +12,8 @@ dotnet build "$root/src/PokeApiNet.vbproj" -nologo -v q
 bin="$root/src/bin/Debug/net48"
 sed -i -e "s#https://pokeapi.co/api/v2/#http://127.0.0.1:$port/api/v2/#" \
        -e "s#https://beta.pokeapi.co/graphql/v1beta#http://127.0.0.1:$port/graphql/v1beta#" \
-       -e "s#https://bulbagarden.net/#http://127.0.0.1:$port/news/#" "$bin/PokeApiNet.exe.config"
+       -e "s#https://bulbagarden.net/#http://127.0.0.1:$port/news/#" \
+       -e "s#http://127.0.0.1:[0-9]*/#http://127.0.0.1:$port/#" "$bin/PokeApiNet.exe.config"
 mono "$root/stubs/StandIn/bin/Debug/net48/StandIn.exe" "$port" &
 stand_in=$!
 trap 'kill $stand_in' EXIT
